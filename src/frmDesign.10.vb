@@ -5,7 +5,6 @@ Partial Public Class frmDesign
 
 #Region "変数"
 
-    Public Property Loading As Boolean
 
 #Region "設定ファイル"
 

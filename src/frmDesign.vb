@@ -398,6 +398,7 @@ Partial Public Class frmDesign
     Private Const gAreasDir As String = "areas"
     'ログクラス宣言
     Public cLog As clsLog
+    Private cEnc As New dream_tools.cTEA
 
 #Region "Form variables(デザインデータテーブル定義)"
 #End Region

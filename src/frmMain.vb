@@ -23,6 +23,7 @@ Partial Public Class frmMain
     Private Const BackCount As Integer = 1
 
     Private cLog As clsLog = Nothing
+    Private cEnc As New dream_tools.cTEA
 
     Public Sub New()
         InitializeComponent()
