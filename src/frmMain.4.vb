@@ -1018,12 +1018,12 @@ Partial Public Class frmMain
                     ' Only type "1" writes the configured SSL name. Any other type writes "ssl="
                     ' with an empty value to the same four files.
                     If set_ds.Tables("ssl").Rows(0).Item("type").ToString = "1" Then
-                        cEnc.FileWrite(gPath & "dyn\work\p\settings\ssl.ini", "ssl=" & set_ds.Tables("ssl").Rows(0).Item("name").ToString, False)
+                        cEnc.FileWrite(gPath & "dyn\release\p\settings\ssl.ini", "ssl=" & set_ds.Tables("ssl").Rows(0).Item("name").ToString, False)
                         cEnc.FileWrite(gPath & "dyn\release\s\settings\ssl.ini", "ssl=" & set_ds.Tables("ssl").Rows(0).Item("name").ToString, False)
                         cEnc.FileWrite(gPath & "dyn\secure\settings\ssl.ini", "ssl=" & set_ds.Tables("ssl").Rows(0).Item("name").ToString, False)
                         cEnc.FileWrite(gPath & "dyn\secure\s\settings\ssl.ini", "ssl=" & set_ds.Tables("ssl").Rows(0).Item("name").ToString, False)
                     Else
-                        cEnc.FileWrite(gPath & "dyn\work\p\settings\ssl.ini", "ssl=", False)
+                        cEnc.FileWrite(gPath & "dyn\release\p\settings\ssl.ini", "ssl=", False)
                         cEnc.FileWrite(gPath & "dyn\release\s\settings\ssl.ini", "ssl=", False)
                         cEnc.FileWrite(gPath & "dyn\secure\settings\ssl.ini", "ssl=", False)
                         cEnc.FileWrite(gPath & "dyn\secure\s\settings\ssl.ini", "ssl=", False)

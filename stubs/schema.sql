@@ -122,16 +122,16 @@ CREATE TABLE B_物件 (
   間取予備 TEXT,
   HP公開 BOOLEAN
 );
-CREATE TABLE 緯度経度マスタ (ID INTEGER PRIMARY KEY, 物件ID INTEGER, 緯度 TEXT, 経度 TEXT, GoogleMap公開 BOOLEAN, 会員公開 BOOLEAN, 名称 TEXT, コメント TEXT, 分類ID INTEGER);
+CREATE TABLE 緯度経度マスタ (ID INTEGER PRIMARY KEY, 物件ID INTEGER, 緯度 DOUBLE, 経度 DOUBLE, GoogleMap公開 BOOLEAN, 会員公開 BOOLEAN, 名称 TEXT, コメント TEXT, 分類ID INTEGER);
 CREATE TABLE 画像マスタ (ID INTEGER PRIMARY KEY, 物件番号 INTEGER, 種類 INTEGER, 表示順 INTEGER, 公開 BOOLEAN, 画像公開 INTEGER, コメント TEXT, 簡易コメント TEXT);
 CREATE TABLE B_物件接道 (物件番号 INTEGER, 表示順 INTEGER, 種別 TEXT, 位置指定 TEXT, 方向 TEXT, 幅員 DOUBLE, 接面 DOUBLE);
-CREATE TABLE 諸費用マスタ (物件番号 INTEGER, 表示順 INTEGER, 諸費用名 TEXT, 諸費用額 TEXT);
+CREATE TABLE 諸費用マスタ (物件番号 INTEGER, 表示順 INTEGER, 諸費用名 TEXT, 諸費用額 INTEGER);
 CREATE TABLE 物件削除履歴 (物件番号 INTEGER, 削除日 DATETIME);
 CREATE TABLE 沿線マスタ (沿線番号 INTEGER PRIMARY KEY, 沿線名 TEXT, 表示順位 INTEGER);
 CREATE TABLE 駅名マスタ (沿線番号 INTEGER, 駅番号 INTEGER, 駅名 TEXT, HP表示 BOOLEAN, HP表示J BOOLEAN, 動的表示 BOOLEAN, 動的表示J BOOLEAN, 表示順位 INTEGER, PRIMARY KEY (沿線番号, 駅番号));
 CREATE TABLE B_間取マスタ (間取番号 INTEGER PRIMARY KEY, 間取 TEXT, 表示順 INTEGER);
 CREATE TABLE Category (Category_no INTEGER, Syubetu INTEGER, Category_name TEXT, Sort_no INTEGER);
-CREATE TABLE Trait (Category_no INTEGER, Syubetu INTEGER, Trait_no INTEGER, Trait_name TEXT, Origin_no INTEGER);
+CREATE TABLE Trait (Category_no INTEGER, Syubetu INTEGER, Trait_no INTEGER, Trait_name TEXT, Origin_no INTEGER, Sort_no INTEGER);
 CREATE TABLE Recommend (Bukken_no INTEGER, Syubetu INTEGER, Sort_no INTEGER);
 CREATE TABLE 業者マスタ (業者No INTEGER PRIMARY KEY, 業者名 TEXT, 業者名フリガナ TEXT, 業者Tel TEXT, 業者Fax TEXT, 業者Email TEXT, URL TEXT, 業者種別 INTEGER, 業者郵便番号 TEXT, 住所 TEXT);
 CREATE TABLE B_種別マスタ (種別番号 INTEGER PRIMARY KEY, 種別 TEXT);
