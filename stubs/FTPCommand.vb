@@ -1,7 +1,7 @@
 ' スタブ: メーカーの FTP ライブラリ（FTPCommand）の代替。
 ' 入手できないため、frmMain.6.vb が呼ぶメンバーだけを System.Net.FtpWebRequest で実装しています。
 ' 追加したファイルを「リモートフォルダ＋ローカルルートからの相対パス」へ送り、必要なフォルダは作成します。
-' ミラーリング時は、サーバ上に同じサイズのファイルがあれば送りません。
+' ミラーリング時は、サーバ上に同じサイズのファイルがあれば送りません（サイズはフォルダの一覧から読みます）。
 Imports System.IO
 Imports System.Net
 
@@ -71,6 +71,7 @@ Namespace Global.AllaDex.Soft.Development.dream_tools.Dream.FTP
         ''' <returns>すべて送れた場合 True、1つでも失敗した場合 False</returns>
         Public Shared Function Upload() As Boolean
             Dim made As New List(Of String)
+            Dim listed As New Dictionary(Of String, Dictionary(Of String, Long))
             Try
                 For Each localFile As String In _Files
                     Dim rel As String = Normalize(localFile)
@@ -95,7 +96,11 @@ Namespace Global.AllaDex.Soft.Development.dream_tools.Dream.FTP
                         End If
                     Next
 
-                    If _Mirror AndAlso RemoteSize(remote) = New FileInfo(localFile).Length Then Continue For
+                    If _Mirror Then
+                        If Not listed.ContainsKey(d) Then listed(d) = RemoteSizes(d & "/")
+                        Dim size As Long
+                        If listed(d).TryGetValue(dirs(dirs.Length - 1), size) AndAlso size = New FileInfo(localFile).Length Then Continue For
+                    End If
 
                     Dim req As FtpWebRequest = Request(remote, WebRequestMethods.Ftp.UploadFile)
                     Dim data As Byte() = File.ReadAllBytes(localFile)
@@ -111,15 +116,19 @@ Namespace Global.AllaDex.Soft.Development.dream_tools.Dream.FTP
             End Try
         End Function
 
-        ' サーバ上のファイルサイズ（無い場合は -1）
-        Private Shared Function RemoteSize(ByVal remote As String) As Long
+        ' サーバ上のフォルダにあるファイルの名前とサイズ（LIST の UNIX 形式を読む。フォルダが無い場合は空）
+        Private Shared Function RemoteSizes(ByVal dir As String) As Dictionary(Of String, Long)
+            Dim sizes As New Dictionary(Of String, Long)
             Try
-                Using res As FtpWebResponse = CType(Request(remote, WebRequestMethods.Ftp.GetFileSize).GetResponse(), FtpWebResponse)
-                    Return res.ContentLength
+                Using res As WebResponse = Request(dir, WebRequestMethods.Ftp.ListDirectoryDetails).GetResponse(), r As New StreamReader(res.GetResponseStream())
+                    Do While r.Peek() >= 0
+                        Dim f As String() = r.ReadLine().Split(New Char() {" "c}, 9, StringSplitOptions.RemoveEmptyEntries)
+                        If f.Length = 9 AndAlso f(0).StartsWith("-") Then sizes(f(8)) = CLng(f(4))
+                    Loop
                 End Using
             Catch ex As WebException
-                Return -1
             End Try
+            Return sizes
         End Function
 
         Private Shared Function Request(ByVal remote As String, ByVal method As String) As FtpWebRequest
