@@ -3,9 +3,11 @@
 
 使い方: upload_hosts.py FTPルート ユーザー パスワード
 127.0.0.1 の空きポートで両方を起動し、"FTPポート HTTPポート" を1行書いて、終了させられるまで動きます。
-HTTP は /b/webdb_update.php にだけ "OK" を返し、受けたパスを FTPルート/../http.log に追記します。
+HTTP は /b/webdb_update.php にだけ "OK" を返し、受けたパスを FTPルートの横の http.log に追記します。
+FTP のログは同じ場所の ftp.log に書きます。
 """
 import http.server
+import logging
 import os
 import sys
 import threading
@@ -16,7 +18,9 @@ from pyftpdlib.servers import FTPServer
 
 root, user, password = sys.argv[1:4]
 os.makedirs(root, exist_ok=True)
-log = os.path.join(os.path.dirname(os.path.abspath(root)), "http.log")
+here = os.path.dirname(os.path.abspath(root))
+log = os.path.join(here, "http.log")
+logging.basicConfig(filename=os.path.join(here, "ftp.log"), level=logging.INFO)
 
 
 class Page(http.server.BaseHTTPRequestHandler):
@@ -30,6 +34,9 @@ class Page(http.server.BaseHTTPRequestHandler):
         self.send_header("Content-Length", str(len(body)))
         self.end_headers()
         self.wfile.write(body)
+
+    def log_message(self, *args):
+        pass
 
 
 auth = DummyAuthorizer()
