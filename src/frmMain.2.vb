@@ -295,13 +295,13 @@ Partial Public Class frmMain
                         If Not srv.Tables("domain") Is Nothing Then
                             ' A non-empty decrypted domain name is preferred. Otherwise the FTP
                             ' server name from the ftp table is used.
-                            If cEnc.DecryptString(srv.Tables("domain").Rows(0).Item("name").ToString, "ENCRYPTION_KEY_PLACEHOLDER") <> "" Then
-                                ssv = cEnc.DecryptString(srv.Tables("domain").Rows(0).Item("name").ToString, "ENCRYPTION_KEY_PLACEHOLDER")
+                            If cEnc.DecryptString(srv.Tables("domain").Rows(0).Item("name").ToString, "<ENCRYPTION_KEY>") <> "" Then
+                                ssv = cEnc.DecryptString(srv.Tables("domain").Rows(0).Item("name").ToString, "<ENCRYPTION_KEY>")
                             Else
-                                ssv = cEnc.DecryptString(srv.Tables("ftp").Rows(0).Item("sv").ToString, "ENCRYPTION_KEY_PLACEHOLDER")
+                                ssv = cEnc.DecryptString(srv.Tables("ftp").Rows(0).Item("sv").ToString, "<ENCRYPTION_KEY>")
                             End If
                         Else
-                            ssv = cEnc.DecryptString(srv.Tables("ftp").Rows(0).Item("sv").ToString, "ENCRYPTION_KEY_PLACEHOLDER")
+                            ssv = cEnc.DecryptString(srv.Tables("ftp").Rows(0).Item("sv").ToString, "<ENCRYPTION_KEY>")
                         End If
 
                         Dim inidata As String = ""
