@@ -20,10 +20,10 @@ Public Class frmServer
         {"sql", "sv", "SQLサーバ", "1"},
         {"sql", "nm", "SQLユーザー名", "1"},
         {"sql", "ps", "SQLパスワード", "1"},
-        {"sql", "svt", "SQLサーバ（接続用・空欄時はSQLサーバ）", "1"},
-        {"sql", "bdb", "データベース名 b（空欄時は dreamb_ユーザー名）", "1"},
-        {"sql", "cdb", "データベース名 c（空欄時は dreamc_ユーザー名）", "1"},
-        {"sql", "acdb", "データベース名 ac（空欄時は dreamac_ユーザー名）", "1"},
+        {"sql", "svt", "SQL接続先（空欄時 SQLサーバ）", "1"},
+        {"sql", "bdb", "DB名 b（空欄時 dreamb_ユーザー名）", "1"},
+        {"sql", "cdb", "DB名 c（空欄時 dreamc_ユーザー名）", "1"},
+        {"sql", "acdb", "DB名 ac（空欄時 dreamac_ユーザー名）", "1"},
         {"ssl", "type", "SSLを使用する", "0"},
         {"ssl", "name", "SSLアドレス", "0"},
         {"static", "path", "静的ページのパス", "1"},
@@ -54,8 +54,8 @@ Public Class frmServer
                 ctl = New TextBox
             End If
             ctl.Name = Items(i, 0) & "_" & Items(i, 1)
-            ctl.Location = New Point(300, 12 + i * 27)
-            ctl.Size = New Size(220, 20)
+            ctl.Location = New Point(340, 12 + i * 27)
+            ctl.Size = New Size(190, 20)
             pnlItems.Controls.Add(ctl)
             ItemControls.Add(ctl)
         Next
