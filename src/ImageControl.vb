@@ -10,8 +10,9 @@ Public Class ImageControl
     Const gWorkDir As String = "work"
     Const gPCDir As String = "p"
     Const gImgDir As String = "images"
-    Const gImgPath As String = "dyn\work\p\images"
-    Const gImgPath_M As String = "dyn\release\p\images"
+    '画像フォルダ（作業用・失敗時の戻し元）。スマートフォン用は ImageControlS が差し替える
+    Protected gImgPath As String = "dyn\work\p\images"
+    Protected gImgPath_M As String = "dyn\release\p\images"
     Private _ImageName As String
     Public Property ImageName() As String
         Get
@@ -160,4 +161,17 @@ Public Class ImageControl
     End Sub
 #End Region
 
+End Class
+
+''' <summary>
+''' スマートフォン用の画像（dyn\work\s\images、戻し元は dyn\release\s\images）を扱う ImageControl
+''' </summary>
+Public Class ImageControlS
+    Inherits ImageControl
+
+    Public Sub New()
+        MyBase.New()
+        gImgPath = "dyn\work\s\images"
+        gImgPath_M = "dyn\release\s\images"
+    End Sub
 End Class

@@ -631,10 +631,7 @@ Partial Public Class frmDesign
 
 #End Region
 
-    ''' <summary>
-    ''' There is no Handles clause, so this runs only where it is attached with AddHandler.
-    ''' </summary>
-    Private Sub tcSettings_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tcSettings_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcSettings.SelectedIndexChanged
         '-概要---------------------------------------------
         ' 選択ページの変更
         '--------------------------------------------------
@@ -805,11 +802,10 @@ Partial Public Class frmDesign
 
 
     ''' <summary>
-    ''' There is no Handles clause, so this runs only where it is attached with AddHandler. CssSet
-    ''' runs before the preview is rebuilt, and a failure in either shows the same load-error
-    ''' message.
+    ''' CssSet runs before the preview is rebuilt, and a failure in either shows the same
+    ''' load-error message.
     ''' </summary>
-    Private Sub btnReload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnReload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReload.Click
         '-概要---------------------------------------------
         ' Design Set 再読み込み
         '--------------------------------------------------

@@ -477,6 +477,12 @@ Partial Public Class frmDesign
                 DsDetailBottom = Nothing
                 DsDetailBottom = New DataSet
             End If
+            If DsTitleAnother IsNot Nothing Then
+                DsTitleAnother.Clear()
+                DsTitleAnother.Dispose()
+                DsTitleAnother = Nothing
+                DsTitleAnother = New DataSet
+            End If
             If DsListItemSMF IsNot Nothing Then
                 DsListItemSMF.Clear()
                 DsListItemSMF.Dispose()

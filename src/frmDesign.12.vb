@@ -22,7 +22,7 @@ Partial Public Class frmDesign
     'アニメーション制御
 #Region ":: アニメーション制御 ::"
     '初期化ボタン
-    Private Sub btnReset_Click(sender As Object, e As EventArgs)
+    Private Sub btnReset_Click(sender As Object, e As EventArgs) Handles btnReset.Click
 
         Try
 
@@ -642,7 +642,8 @@ Public Class dgvDropDownCells
     Private Sub ShowDropDown(sender As Object, e As EventArgs, first As Boolean)
         Try
 
-            If Loading = False Then
+            ' コンボ（項目）セル以外では編集を始めない
+            If Loading = False AndAlso TypeOf DirectCast(sender, DataGridView).CurrentCell Is DataGridViewComboBoxCell Then
 
                 Dim dgv As DataGridView = DirectCast(sender, DataGridView)
                 Dim cbo As DataGridViewComboBoxEditingControl
@@ -651,9 +652,9 @@ Public Class dgvDropDownCells
 
                 cbo = CType(dgv.EditingControl, DataGridViewComboBoxEditingControl)
 
-                ' Rows 0 to 2 become editable so text can be typed; row 3 keeps the grid's own
-                ' list style.
-                If cbo.EditingControlRowIndex < 3 Then
+                ' Item cells (rows 0 to 2 here) become editable so text can be typed; row 3 keeps
+                ' the grid's own list style.
+                If IsItemCell(dgv, dgv.CurrentCell.ColumnIndex, cbo.EditingControlRowIndex) Then
                     cbo.DropDownStyle = ComboBoxStyle.DropDown
                 End If
 
@@ -709,7 +710,7 @@ Public Class dgvDropDownCells
 
         ' With sync on, text in rows 0 to 2 must match an entry of the bound list or the edit is
         ' cancelled. A changed value is copied to the same cell of the head grid.
-        If Loading = False AndAlso _SyncHead.Checked And e.RowIndex < 3 Then
+        If Loading = False AndAlso _SyncHead.Checked And IsItemCell(dgv, e.ColumnIndex, e.RowIndex) Then
             cbo = CType(dgv.EditingControl, DataGridViewComboBoxEditingControl)
 
             If cbo IsNot Nothing Then
@@ -727,7 +728,7 @@ Public Class dgvDropDownCells
             End If
 
             If dgv.Item(e.ColumnIndex, e.RowIndex).Value.ToString <> TmpStr Then
-                _dgvHead(e.ColumnIndex, e.RowIndex).Value = dgv.Item(e.ColumnIndex, e.RowIndex).Value
+                SyncCell(dgv, e.ColumnIndex, e.RowIndex).Value = dgv.Item(e.ColumnIndex, e.RowIndex).Value
             End If
         End If
 
@@ -743,13 +744,13 @@ Public Class dgvDropDownCells
         Dim dgv As DataGridView
         Dim cbo As DataGridViewComboBoxCell
 
-        If Loading = False Then
+        If Loading = False AndAlso TypeOf DirectCast(sender, DataGridView).Item(e.ColumnIndex, e.RowIndex) Is DataGridViewComboBoxCell Then
             dgv = DirectCast(sender, DataGridView)
             cbo = CType(dgv.Item(e.ColumnIndex, e.RowIndex), DataGridViewComboBoxCell)
 
             If cbo.DataSource IsNot Nothing Then
-                If _SyncHead.Checked And e.RowIndex < 3 Then
-                    _dgvHead(e.ColumnIndex, e.RowIndex).Value = ""
+                If _SyncHead.Checked And IsItemCell(dgv, e.ColumnIndex, e.RowIndex) Then
+                    SyncCell(dgv, e.ColumnIndex, e.RowIndex).Value = ""
                 End If
             Else
                 e.Cancel = False
@@ -759,5 +760,39 @@ Public Class dgvDropDownCells
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' 項目セル（同期・手入力の対象）かどうか。項目グリッドでは 1～3 段目（4 段目は文字位置）
+    ''' </summary>
+    Protected Overridable Function IsItemCell(dgv As DataGridView, col As Integer, row As Integer) As Boolean
+        Return row < 3
+    End Function
+
+    ''' <summary>
+    ''' 項目選択時に表示名称を同期するセル。項目グリッドでは見出しグリッドの同じ位置
+    ''' </summary>
+    Protected Overridable Function SyncCell(dgv As DataGridView, col As Integer, row As Integer) As DataGridViewCell
+        Return _dgvHead(col, row)
+    End Function
+
+End Class
+
+'ドロップダウン設定用クラス（見出しグリッド無し：名称列と項目列が交互に並ぶグリッド用）
+Public Class dgvDropDownSingleCells
+    Inherits dgvDropDownCells
+
+    ''' <summary>
+    ''' 項目（コンボ）列のセルが対象
+    ''' </summary>
+    Protected Overrides Function IsItemCell(dgv As DataGridView, col As Integer, row As Integer) As Boolean
+        Return TypeOf dgv.Columns(col) Is DataGridViewComboBoxColumn
+    End Function
+
+    ''' <summary>
+    ''' 選択した項目は左隣の名称列へ同期する
+    ''' </summary>
+    Protected Overrides Function SyncCell(dgv As DataGridView, col As Integer, row As Integer) As DataGridViewCell
+        Return dgv(col - 1, row)
+    End Function
 
 End Class

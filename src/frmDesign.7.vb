@@ -580,10 +580,10 @@ Partial Public Class frmDesign
                 ' The item and bottom grids are unbound before their columns are rebuilt for the
                 ' new type, and rebound to that type's table afterwards.
                 grdDetailItem.DataSource = Nothing
-                ItemColumnSet(grdDetailItem, arrDetItem, modes.pc_detail, tar)
+                ItemColumnSet(grdDetailItem, arrDetItem, 4, tar)
                 grdDetailHead.DataSource = DsDetailHead.Tables(tar)
                 grdDetailItem.DataSource = DsDetailItem.Tables(tar)
-                ItemComboSet(grdDetailItem, modes.pc_detail)
+                ItemComboSet(grdDetailItem, 4)
                 RowTitleSet(grdDetailHead, grdDetailItem)
 
                 grdDetailBottom.DataSource = Nothing
