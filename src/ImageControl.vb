@@ -22,9 +22,8 @@ Public Class ImageControl
             _ImageName = value
             If _ImageName <> "" Then
                 If File.Exists(gPath & gImgPath & "\" & _ImageName) Then
-                    picImage.ImageLocation = gPath & gImgPath & "\" & _ImageName
-                    'アニメGIF指定されていた場合用のバグ対策
-                    picImage.LoadAsync()
+                    'アニメGIF指定されていた場合用のバグ対策（ImageLocation を設定して非同期読込。Mono では設定と LoadAsync() の二重読込になるため一括で行う）
+                    picImage.LoadAsync(gPath & gImgPath & "\" & _ImageName)
                 End If
             End If
         End Set
@@ -113,10 +112,9 @@ Public Class ImageControl
     Private Sub reDraw()
         If _ImageName <> "" Then
             If File.Exists(gPath & gImgPath & "\" & _ImageName) Then
-                picImage.ImageLocation = gPath & gImgPath & "\" & _ImageName
                 Try
-                    'アニメGIF指定されていた場合用のバグ対策
-                    picImage.LoadAsync()
+                    'アニメGIF指定されていた場合用のバグ対策（ImageLocation の設定と非同期読込）
+                    picImage.LoadAsync(gPath & gImgPath & "\" & _ImageName)
                 Catch
                     MsgBox("選択された画像が描画できませんでした。" & vbCrLf & "選択前の画像に戻ります。", MsgBoxStyle.Exclamation, "描画エラー")
                     ' On failure the same-named file from dyn\release\p\images is copied back over
