@@ -708,8 +708,9 @@ Public Class dgvDropDownCells
         ' below is the new value. TmpStr keeps the previous one.
         dgv.Item(e.ColumnIndex, e.RowIndex).Value = e.FormattedValue
 
-        ' With sync on, text in rows 0 to 2 must match an entry of the bound list or the edit is
-        ' cancelled. A changed value is copied to the same cell of the head grid.
+        ' With sync on, text in an item cell (rows 0 to 2 here) must match an entry of the bound
+        ' list or the edit is cancelled. A changed value is copied to SyncCell (here the same cell
+        ' of the head grid).
         If Loading = False AndAlso _SyncHead.Checked And IsItemCell(dgv, e.ColumnIndex, e.RowIndex) Then
             cbo = CType(dgv.EditingControl, DataGridViewComboBoxEditingControl)
 
@@ -737,7 +738,7 @@ Public Class dgvDropDownCells
 
     ''' <summary>
     ''' Handling this event keeps the grid's default error dialog from appearing. With sync on, a
-    ''' rejected value in rows 0 to 2 empties the matching head cell.
+    ''' rejected value in an item cell empties its SyncCell.
     ''' </summary>
     Private Sub grdItem_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles _dgvItem.DataError
 
