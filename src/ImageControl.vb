@@ -10,8 +10,9 @@ Public Class ImageControl
     Const gWorkDir As String = "work"
     Const gPCDir As String = "p"
     Const gImgDir As String = "images"
-    Const gImgPath As String = "dyn\work\p\images"
-    Const gImgPath_M As String = "dyn\release\p\images"
+    '画像フォルダ（作業用・失敗時の戻し元）。スマートフォン用は ImageControlS が差し替える
+    Protected gImgPath As String = "dyn\work\p\images"
+    Protected gImgPath_M As String = "dyn\release\p\images"
     Private _ImageName As String
     Public Property ImageName() As String
         Get
@@ -21,9 +22,8 @@ Public Class ImageControl
             _ImageName = value
             If _ImageName <> "" Then
                 If File.Exists(gPath & gImgPath & "\" & _ImageName) Then
-                    picImage.ImageLocation = gPath & gImgPath & "\" & _ImageName
-                    'アニメGIF指定されていた場合用のバグ対策
-                    picImage.LoadAsync()
+                    'アニメGIF指定されていた場合用のバグ対策（ImageLocation を設定して非同期読込。Mono では設定と LoadAsync() の二重読込になるため一括で行う）
+                    picImage.LoadAsync(gPath & gImgPath & "\" & _ImageName)
                 End If
             End If
         End Set
@@ -112,10 +112,9 @@ Public Class ImageControl
     Private Sub reDraw()
         If _ImageName <> "" Then
             If File.Exists(gPath & gImgPath & "\" & _ImageName) Then
-                picImage.ImageLocation = gPath & gImgPath & "\" & _ImageName
                 Try
-                    'アニメGIF指定されていた場合用のバグ対策
-                    picImage.LoadAsync()
+                    'アニメGIF指定されていた場合用のバグ対策（ImageLocation の設定と非同期読込）
+                    picImage.LoadAsync(gPath & gImgPath & "\" & _ImageName)
                 Catch
                     MsgBox("選択された画像が描画できませんでした。" & vbCrLf & "選択前の画像に戻ります。", MsgBoxStyle.Exclamation, "描画エラー")
                     ' On failure the same-named file from dyn\release\p\images is copied back over
@@ -160,4 +159,17 @@ Public Class ImageControl
     End Sub
 #End Region
 
+End Class
+
+''' <summary>
+''' スマートフォン用の画像（dyn\work\s\images、戻し元は dyn\release\s\images）を扱う ImageControl
+''' </summary>
+Public Class ImageControlS
+    Inherits ImageControl
+
+    Public Sub New()
+        MyBase.New()
+        gImgPath = "dyn\work\s\images"
+        gImgPath_M = "dyn\release\s\images"
+    End Sub
 End Class
