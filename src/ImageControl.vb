@@ -46,7 +46,7 @@ Public Class ImageControl
                     End If
                     ' The stream stays open while the image is shown, because Image.FromStream
                     ' needs it for the image's lifetime. It is closed only before the file is
-                    ' replaced, or in Clear and StopAnime.
+                    ' replaced, or in Clear (also run at Dispose) and StopAnime.
                     hStream = New FileStream(gPath & gImgPath & "\" & _AnimeGif, FileMode.Open)
                     picImage.Image = Image.FromStream(hStream)
                 End If
@@ -78,33 +78,41 @@ Public Class ImageControl
     End Sub
 
     ''' <summary>
-    ''' Releases the file handle held for AnimeGif so the file can be replaced; the shown image is
-    ''' not disposed here.
+    ''' Releases the file handle held for AnimeGif, and the image read from it, so the file can be
+    ''' replaced.
     ''' </summary>
     Public Sub Clear()
         If hStream IsNot Nothing Then
             hStream.Close()
             hStream.Dispose()
             hStream = Nothing
+            picImage.Image.Dispose()
+            picImage.Image = Nothing
         End If
     End Sub
 
     Private Sub picImage_Click(sender As Object, e As System.EventArgs) Handles picImage.Click
         If OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            If _ImageName <> "" Then
-                ' The picked file is copied under the fixed name, overwriting the work copy; its
-                ' own name is not kept.
-                File.Copy(OpenFileDialog.FileName, gPath & gImgPath & "\" & _ImageName, True)
-            ElseIf _AnimeGif <> "" Then
-                ' The open stream holds the file, so it is closed before File.Copy overwrites it.
-                If hStream IsNot Nothing Then
-                    hStream.Close()
-                    hStream.Dispose()
-                    hStream = Nothing
-                    picImage.Image.Dispose()
+            Try
+                If _ImageName <> "" Then
+                    ' The picked file is copied under the fixed name, overwriting the work copy; its
+                    ' own name is not kept.
+                    File.Copy(OpenFileDialog.FileName, gPath & gImgPath & "\" & _ImageName, True)
+                ElseIf _AnimeGif <> "" Then
+                    ' The open stream holds the file, so it is closed before File.Copy overwrites it.
+                    If hStream IsNot Nothing Then
+                        hStream.Close()
+                        hStream.Dispose()
+                        hStream = Nothing
+                        picImage.Image.Dispose()
+                        picImage.Image = Nothing
+                    End If
+                    File.Copy(OpenFileDialog.FileName, gPath & gImgPath & "\" & _AnimeGif, True)
                 End If
-                File.Copy(OpenFileDialog.FileName, gPath & gImgPath & "\" & _AnimeGif, True)
-            End If
+            Catch ex As Exception
+                ' コピーできなかった場合は、作業フォルダの元の画像をそのまま描画し直す
+                MsgBox("選択された画像をコピーできませんでした。" & vbCrLf & "選択前の画像に戻ります。", MsgBoxStyle.Exclamation, "コピーエラー")
+            End Try
             reDraw()
         End If
     End Sub
@@ -113,6 +121,8 @@ Public Class ImageControl
         If _ImageName <> "" Then
             If File.Exists(gPath & gImgPath & "\" & _ImageName) Then
                 Try
+                    ' LoadAsync は描画できない画像でも例外を出さないため、先に読み込んで確かめる
+                    Image.FromStream(New MemoryStream(File.ReadAllBytes(gPath & gImgPath & "\" & _ImageName))).Dispose()
                     'アニメGIF指定されていた場合用のバグ対策（ImageLocation の設定と非同期読込）
                     picImage.LoadAsync(gPath & gImgPath & "\" & _ImageName)
                 Catch
@@ -130,9 +140,19 @@ Public Class ImageControl
                     hStream.Dispose()
                     hStream = Nothing
                     picImage.Image.Dispose()
+                    picImage.Image = Nothing
                 End If
-                hStream = New FileStream(gPath & gImgPath & "\" & _AnimeGif, FileMode.Open)
-                picImage.Image = Image.FromStream(hStream)
+                Try
+                    hStream = New FileStream(gPath & gImgPath & "\" & _AnimeGif, FileMode.Open)
+                    picImage.Image = Image.FromStream(hStream)
+                Catch
+                    MsgBox("選択された画像が描画できませんでした。" & vbCrLf & "選択前の画像に戻ります。", MsgBoxStyle.Exclamation, "描画エラー")
+                    ' 画像と同じく、dyn\release の同名ファイルを作業用へ戻して読み直す
+                    hStream.Close()
+                    File.Copy(gPath & gImgPath_M & "\" & _AnimeGif, gPath & gImgPath & "\" & _AnimeGif, True)
+                    hStream = New FileStream(gPath & gImgPath & "\" & _AnimeGif, FileMode.Open)
+                    picImage.Image = Image.FromStream(hStream)
+                End Try
             End If
         End If
     End Sub
@@ -145,6 +165,7 @@ Public Class ImageControl
                 hStream.Dispose()
                 hStream = Nothing
                 picImage.Image.Dispose()
+                picImage.Image = Nothing
             End If
         End If
     End Sub

@@ -346,7 +346,7 @@ Partial Public Class frmDesign
 
             '全件アップフラグの作成
             If Not File.Exists(gPath & "dyn\fullupload") Then
-                File.Create(gPath & "dyn\fullupload")
+                File.Create(gPath & "dyn\fullupload").Close()
             End If
 
             ' The label is placed from the form size. An 800 x 600 form gives (347, 290).

@@ -39,7 +39,7 @@ Partial Public Class frmDesign
 
             Cursor = Cursors.WaitCursor
 
-            If File.Exists(gPath & "dyn\fullupload") = False Then File.Create(gPath & "dyn\fullupload")
+            If File.Exists(gPath & "dyn\fullupload") = False Then File.Create(gPath & "dyn\fullupload").Close()
 
             '初期設定ファイルをデフォルト位置へコピー
             File.Copy(gPath & "dyn\orig\design.xml", gPath & "dyn\design.xml", True)
@@ -688,7 +688,7 @@ Public Class dgvDropDownCells
 
         If e.KeyCode = Keys.Enter Then
             DirectCast(sender, DataGridViewComboBoxEditingControl).DroppedDown = False
-            RemoveHandler DirectCast(sender, DataGridViewComboBoxEditingControl).EditingControlDataGridView.PreviewKeyDown, AddressOf CatchKeyDown
+            RemoveHandler DirectCast(sender, DataGridViewComboBoxEditingControl).PreviewKeyDown, AddressOf CatchKeyDown
         End If
 
     End Sub
@@ -709,8 +709,8 @@ Public Class dgvDropDownCells
         dgv.Item(e.ColumnIndex, e.RowIndex).Value = e.FormattedValue
 
         ' With sync on, text in an item cell (rows 0 to 2 here) must match an entry of the bound
-        ' list or the edit is cancelled. A changed value is copied to SyncCell (here the same cell
-        ' of the head grid).
+        ' list, or the edit is cancelled and the cell gets TmpStr back. A changed value is copied
+        ' to SyncCell (here the same cell of the head grid).
         If Loading = False AndAlso _SyncHead.Checked And IsItemCell(dgv, e.ColumnIndex, e.RowIndex) Then
             cbo = CType(dgv.EditingControl, DataGridViewComboBoxEditingControl)
 
@@ -725,6 +725,7 @@ Public Class dgvDropDownCells
                     End If
                 Next
                 e.Cancel = blnFlag
+                If e.Cancel Then dgv.Item(e.ColumnIndex, e.RowIndex).Value = TmpStr
 
             End If
 

@@ -37,10 +37,12 @@ Partial Public Class frmMain
                     If Not dreamZip.dream_zip.unzip(gPath & "dyn.zip", gPath, Me.Left, Me.Width, Me.Top, Me.Height) Then
                         MsgBox("動作環境が正常に構築されていません。", vbOKOnly + vbCritical, "構成エラー")
                         Me.Close()
+                        Exit Sub
                     End If
                 Else
                     MsgBox("動作環境が正常に構築されていません。", vbOKOnly + vbCritical, "構成エラー")
                     Me.Close()
+                    Exit Sub
                 End If
             Else
                 If File.Exists(gPath & "dyn\orig\version") Then
@@ -53,6 +55,7 @@ Partial Public Class frmMain
                         If verNo < 6 AndAlso Not dreamZip.dream_zip.unzip(gPath & "dyn.zip", gPath, Me.Left, Me.Width, Me.Top, Me.Height) Then
                             MsgBox("動作環境が正常に構築されていません。", vbOKOnly + vbCritical, "構成エラー")
                             Me.Close()
+                            Exit Sub
                         End If
                     End If
                 Else
@@ -61,6 +64,7 @@ Partial Public Class frmMain
                     If Not dreamZip.dream_zip.unzip(gPath & "dyn.zip", gPath, Me.Left, Me.Width, Me.Top, Me.Height) Then
                         MsgBox("動作環境が正常に構築されていません。", vbOKOnly + vbCritical, "構成エラー")
                         Me.Close()
+                        Exit Sub
                     End If
                 End If
             End If

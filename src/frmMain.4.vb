@@ -1212,6 +1212,7 @@ Partial Public Class frmMain
 
 
                 Catch ex As Exception
+                    cLog.WriteLog("【エラー】【btnUpload_Click】" & ex.Message)
                     ftp_flg = False
 
                 Finally

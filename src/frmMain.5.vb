@@ -274,10 +274,10 @@ Partial Public Class frmMain
 
         Try
             Dim row As DataRow
-            ' Unlike CreateBukkenLine, the fields here are wrapped in quotes without
-            ' DoubleQuotePlus, so text is written exactly as stored. This also applies to the
-            ' other table-based functions below. One CRLF-terminated line is produced per row, and
-            ' an empty table returns an empty string.
+            ' As in CreateBukkenLine, the comments go through DoubleQuotePlus so that a quote in
+            ' them cannot end the field; the other fields here and in the other table-based
+            ' functions below are written as stored. One CRLF-terminated line is produced per row,
+            ' and an empty table returns an empty string.
             For Each row In dtImages.Rows
                 ' The output has eight fields per image, in this order. A missing column raises an
                 ' ArgumentException, which is logged and rethrown.
@@ -287,8 +287,8 @@ Partial Public Class frmMain
                 wText = wText & vbTab & """" & row("表示順").ToString & """"
                 wText = wText & vbTab & """" & row("公開").ToString & """"
                 wText = wText & vbTab & """" & row("画像公開").ToString & """"
-                wText = wText & vbTab & """" & row("コメント").ToString & """"
-                wText = wText & vbTab & """" & row("簡易コメント").ToString & """"
+                wText = wText & vbTab & """" & DoubleQuotePlus(row("コメント").ToString) & """"
+                wText = wText & vbTab & """" & DoubleQuotePlus(row("簡易コメント").ToString) & """"
                 wImagesLine = wImagesLine & wText & vbCrLf
             Next row
 
@@ -325,7 +325,7 @@ Partial Public Class frmMain
             wLatLngLine = wLatLngLine & vbTab & """" & row("GoogleMap公開").ToString & """"
             wLatLngLine = wLatLngLine & vbTab & """" & row("会員公開").ToString & """"
             wLatLngLine = wLatLngLine & vbTab & """" & row("名称").ToString & """"
-            wLatLngLine = wLatLngLine & vbTab & """" & row("コメント").ToString & """"
+            wLatLngLine = wLatLngLine & vbTab & """" & DoubleQuotePlus(row("コメント").ToString) & """"
             wLatLngLine = wLatLngLine & vbTab & """" & row("分類ID").ToString & """"
 
             ' The CRLF is appended after the last field, as in the other line builders.

@@ -134,7 +134,7 @@ Partial Public Class frmMain
                                                     ' For example, 2 limits results to listings from the
                                                     ' last 2 years. CInt keeps the interval numeric.
                                                     strWhere = strWhere & " AND " & dr2.Item("WebName").ToString & " >= " & _
-                                                    "DATE_FORMAT(CAST(DATE_ADD(NOW(),INTERVAL -" & CInt(dr2.Item("TextData1").ToString) & " YEAR) AS CHAR), '%Y/%M')"
+                                                    "DATE_FORMAT(CAST(DATE_ADD(NOW(),INTERVAL -" & CInt(dr2.Item("TextData1").ToString) & " YEAR) AS CHAR), '%Y/%m')"
                                                 End If
                                             Case 11
                                                 ' oo日以内掲載物件

@@ -94,6 +94,14 @@ Public Class DesignTests
                        Assert.True(d.chkSyncHead3.Checked)
                        ChooseItem(d.grdListItemSMF, 3, 1, "種目")
                        Assert.Equal({"種目", "種目"}, {d.grdListItemSMF(2, 1).Value.ToString, d.grdListItemSMF(3, 1).Value.ToString})
+                       ' 一覧に無い文字の入力は取り消され、セルにも見出しにも残らない
+                       d.grdListItemSMF.CurrentCell = d.grdListItemSMF(3, 1)
+                       d.grdListItemSMF.BeginEdit(True)
+                       d.grdListItemSMF.EditingControl.Text = "一覧に無い項目"
+                       d.grdListItemSMF.NotifyCurrentCellDirty(True)
+                       Assert.False(d.grdListItemSMF.EndEdit())
+                       d.grdListItemSMF.CancelEdit()
+                       Assert.Equal({"種目", "種目"}, {d.grdListItemSMF(2, 1).Value.ToString, d.grdListItemSMF(3, 1).Value.ToString})
                        d.chkSyncHead3.Checked = False
                        ChooseItem(d.grdListItemSMF, 3, 1, "価格")
                        Assert.Equal({"種目", "価格"}, {d.grdListItemSMF(2, 1).Value.ToString, d.grdListItemSMF(3, 1).Value.ToString})
@@ -173,7 +181,33 @@ Public Class DesignTests
         Assert.Contains("<td colspan=""3"">Bk[[ %物件番号% ]]</td>", Text("dyn\work\p\parts\detail_bottom0.txt"))
         Assert.Equal(File.ReadAllBytes(img), File.ReadAllBytes(P("dyn\release\p\images\logo_low_n.png")))
         Assert.Equal(File.ReadAllBytes(img), File.ReadAllBytes(P("dyn\release\s\images\search-img.png")))
-        Assert.True(File.Exists(P("dyn\fullupload")))
+        ' 全件アップフラグは閉じてあり、後から書き換えられる
+        File.Open(P("dyn\fullupload"), FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
+    End Sub
+
+    <Fact>
+    Public Sub UnreadablePickGoesBackToTheReleaseImageAndStoppedAnimationStillPaints()
+        File.WriteAllText(P("bad.ico"), "not an image")
+        WithDesign(Sub(d)
+                       TestEnv.Answers.Enqueue("OK")
+                       PickImage(d.icFavicon, P("bad.ico"), "dyn\work\p\images")
+                       Assert.Equal(File.ReadAllBytes(P("dyn\release\p\images\favicon.ico")), File.ReadAllBytes(P("dyn\work\p\images\favicon.ico")))
+                       Assert.StartsWith("描画エラー：", TestEnv.Dialogs.Last())
+                       ' アニメ GIF も同じ（クリックと同じく、止めてからコピーして再描画）
+                       TestEnv.Answers.Enqueue("OK")
+                       d.icSearchAnime.StopAnime()
+                       File.Copy(P("bad.ico"), P("dyn\work\p\images\loading3.gif"), True)
+                       CallPrivate(d.icSearchAnime, "reDraw")
+                       Assert.Equal(File.ReadAllBytes(P("dyn\release\p\images\loading3.gif")), File.ReadAllBytes(P("dyn\work\p\images\loading3.gif")))
+
+                       ' 初期化と同じく止めたアニメーションも、再開までの間に描画できる
+                       d.icImgAnime.StopAnime()
+                       Using bmp As New Drawing.Bitmap(50, 50)
+                           d.icImgAnime.picImage.DrawToBitmap(bmp, New Drawing.Rectangle(0, 0, 50, 50))
+                       End Using
+                       d.icImgAnime.StartAnime()
+                   End Sub)
+        NoErrors()
     End Sub
 
     <Fact>

@@ -219,7 +219,8 @@ Public Class UploadTests
         Sql("INSERT INTO B_物件 (物件分類, 物件番号, 種別, 特色コード, 特選コード, 備考, 公開オプション, 編集日, 確認予定日, HP公開) VALUES (1, 101, 1, '0101', '1', ?, 0, ?, ?, True)",
             "a_b\c""d%", New Date(2026, 3, 4, 5, 6, 7), New Date(2026, 4, 1))
         Sql("INSERT INTO B_物件 (物件分類, 物件番号, 種別, 特選コード, 公開オプション, 編集日, HP公開) VALUES (1, 201, 3, '1', 0, ?, True)", New Date(2026, 3, 4))
-        Sql("INSERT INTO 緯度経度マスタ VALUES (1, 101, 35.5, 139.25, True, False, ?, ?, 1)", "名称", "コメント")
+        Sql("INSERT INTO 緯度経度マスタ VALUES (1, 101, 35.5, 139.25, True, False, ?, ?, 1)", "名称", "駅から""3分""")
+        Sql("INSERT INTO 画像マスタ VALUES (1, 101, 2, 1, True, 0, ?, ?)", "外観""南東""", "a" & vbTab & "b")
         Sql("INSERT INTO 物件削除履歴 VALUES (105, ?)", Now)
 
         Using f As New frmMain
@@ -239,9 +240,12 @@ Public Class UploadTests
                 Assert.Equal("""|4|""", b101(119))
                 Assert.Equal("""|5|""", b201(119))
 
-                Assert.Equal("""1""" & vbTab & """101""" & vbTab & """35.5""" & vbTab & """139.25""" & vbTab & """True""" & vbTab & """False""" & vbTab & """名称""" & vbTab & """コメント""" & vbTab & """1""" & vbCrLf,
+                Assert.Equal("""1""" & vbTab & """101""" & vbTab & """35.5""" & vbTab & """139.25""" & vbTab & """True""" & vbTab & """False""" & vbTab & """名称""" & vbTab & """駅から&quot;3分&quot;""" & vbTab & """1""" & vbCrLf,
                              CallPrivate(f, "CreateLatLngLine", dt.Rows(0)))
                 Assert.Equal("", dt.Rows(1)("ID").ToString)
+                ' 画像のコメントも引用符を置き換える（タブは引用符の中にそのまま）
+                Assert.Equal("""1""" & vbTab & """101""" & vbTab & """2""" & vbTab & """1""" & vbTab & """True""" & vbTab & """0""" & vbTab & """外観&quot;南東&quot;""" & vbTab & """a" & vbTab & "b""" & vbCrLf,
+                             CallPrivate(f, "CreateImagesLine", clsDB.GetDataFromSql(con, "SELECT * FROM 画像マスタ")))
 
                 Dim del As DataTable = clsDB.GetDataFromSql(con, "SELECT 物件番号 FROM B_物件 WHERE 物件番号 = 201")
                 Assert.Equal("""201""" & vbCrLf & """105""" & vbCrLf, CallPrivate(f, "CreateBukkenDelLine", del, clsDB.GetDataFromSql(con, "SELECT 物件番号 FROM 物件削除履歴")))
@@ -268,6 +272,7 @@ Public Class UploadTests
                        New Object() {6, 8, "tokusyoku_id", Nothing, "特色コード", "99", Nothing},
                        New Object() {7, 9, "kubun", Nothing, "区分", "A", Nothing},
                        New Object() {7, 9, "kubun", Nothing, "区分", "B", Nothing},
+                       New Object() {8, 10, "keisai_ym", Nothing, "掲載年月", "2", Nothing},
                        New Object() {9, 12, "bikou", Nothing, "備考", "駅近", Nothing}}
             Sql("INSERT INTO SearchConditions (SetID, CondID, CondType, WebName, WebName2, LocalName, TextData1, TextData2) VALUES (1, ?, ?, ?, ?, ?, ?, ?)", c)
         Next
@@ -277,7 +282,8 @@ Public Class UploadTests
                          """bukken_no > 0 AND bukken_name = 'O''Neil' AND (direction = 1 OR direction = 3)" &
                          " AND ((ken = 13 OR ken2 = 13 OR ken3 = 13) OR (ken = 14 AND city = 100) OR (ken2 = 14 AND city2 = 100) OR (ken3 = 14 AND city3 = 100))" &
                          " AND ((toho >= 1 AND toho <= 10) OR (toho2 >= 1 AND toho2 <= 10) OR (toho3 >= 1 AND toho3 <= 10)) AND price >= 1000" &
-                         " AND tokusyoku_id LIKE '%|7|%' AND (kubun = 'A' OR kubun = 'B') AND bikou LIKE '%駅近%'""" & vbTab & """True""" & vbTab & """3""" & vbCrLf,
+                         " AND tokusyoku_id LIKE '%|7|%' AND (kubun = 'A' OR kubun = 'B')" &
+                         " AND keisai_ym >= DATE_FORMAT(CAST(DATE_ADD(NOW(),INTERVAL -2 YEAR) AS CHAR), '%Y/%m') AND bikou LIKE '%駅近%'""" & vbTab & """True""" & vbTab & """3""" & vbCrLf,
                          CallPrivate(f, "CreateSearchLine"))
         End Using
     End Sub
