@@ -109,7 +109,7 @@ Public Class ImageControl
                     End If
                     File.Copy(OpenFileDialog.FileName, gPath & gImgPath & "\" & _AnimeGif, True)
                 End If
-            Catch ex As Exception
+            Catch
                 ' コピーできなかった場合は、作業フォルダの元の画像をそのまま描画し直す
                 MsgBox("選択された画像をコピーできませんでした。" & vbCrLf & "選択前の画像に戻ります。", MsgBoxStyle.Exclamation, "コピーエラー")
             End Try
@@ -149,9 +149,9 @@ Public Class ImageControl
                     MsgBox("選択された画像が描画できませんでした。" & vbCrLf & "選択前の画像に戻ります。", MsgBoxStyle.Exclamation, "描画エラー")
                     ' 画像と同じく、dyn\release の同名ファイルを作業用へ戻して読み直す
                     hStream.Close()
+                    hStream = Nothing
                     File.Copy(gPath & gImgPath_M & "\" & _AnimeGif, gPath & gImgPath & "\" & _AnimeGif, True)
-                    hStream = New FileStream(gPath & gImgPath & "\" & _AnimeGif, FileMode.Open)
-                    picImage.Image = Image.FromStream(hStream)
+                    StartAnime()
                 End Try
             End If
         End If
