@@ -1,5 +1,3 @@
-Imports DynamicHP.Type
-
 Partial Public Class frmDesign
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Xml
-Imports DynamicHP.cConstants
 
 Partial Public Class frmDesign
     Inherits System.Windows.Forms.Form

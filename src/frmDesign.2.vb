@@ -1,6 +1,4 @@
 Imports dreamZip
-Imports dreamTools
-Imports cSearchForm
 
 Partial Public Class frmDesign
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,3 @@
-Imports dreamCore
 Imports dreamZip
 
 

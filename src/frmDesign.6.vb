@@ -1,13 +1,3 @@
-Imports dreamTools.Utility
-Imports dreamTools.Data
-Imports DynamicHP.CommonSearch
-Imports DynamicHP.cGlobal
-Imports DynamicHP.MyFunctions
-Imports DynamicHP.frmMenu
-Imports DynamicHP.frmFolderLinks
-Imports DynamicHP.frmShopMaster
-Imports DynamicHP.Utilities
-Imports DynamicHP.DBData
 Imports System.Data.SqlClient
 Partial Public Class frmDesign
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports dolphin
 Imports Microsoft.VisualBasic
 Partial Public Class frmDesign
     Inherits System.Windows.Forms.Form

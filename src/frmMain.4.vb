@@ -2,8 +2,6 @@ Imports System.Runtime.InteropServices '引数で渡す場合にこれが必要
 Imports System.IO
 Imports System.Security.Cryptography
 Imports System.ComponentModel
-Imports dreamS
-Imports dreamI
 Imports dreamZip
 Imports dream_tools
 Imports dream_tools.cTEA
