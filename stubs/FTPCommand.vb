@@ -1,5 +1,5 @@
 ' スタブ: メーカーの FTP ライブラリ（FTPCommand）の代替。
-' 入手できないため、frmMain.6.vb が呼ぶメンバーだけを System.Net.FtpWebRequest で実装しています。
+' 入手できないため、frmMain.SearchAndFtp.vb が呼ぶメンバーだけを System.Net.FtpWebRequest で実装しています。
 ' 追加したファイルを「リモートフォルダ＋ローカルルートからの相対パス」へ送り、必要なフォルダは作成します。
 ' ミラーリング時は、サーバ上に同じサイズのファイルがあれば送りません（サイズはフォルダの一覧から読みます）。
 Imports System.IO
