@@ -127,7 +127,7 @@ Public Class ImageControl
                     picImage.LoadAsync(gPath & gImgPath & "\" & _ImageName)
                 Catch
                     MsgBox("選択された画像が描画できませんでした。" & vbCrLf & "選択前の画像に戻ります。", MsgBoxStyle.Exclamation, "描画エラー")
-                    ' On failure the same-named file from dyn\release\p\images is copied back over
+                    ' On failure the same-named file from the release folder (gImgPath_M) is copied back over
                     ' the work copy and loaded.
                     File.Copy(gPath & gImgPath_M & "\" & _ImageName, gPath & gImgPath & "\" & _ImageName, True)
                     picImage.LoadAsync()

@@ -39,7 +39,7 @@ Partial Public Class frmMain
         ' published images.
         My.Computer.FileSystem.CopyDirectory(gPath & "dyn\release\p\images", gPath & "dyn\work\p\images", FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.DoNothing)
         My.Computer.FileSystem.CopyDirectory(gPath & "dyn\release\s\images", gPath & "dyn\work\s\images", FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.DoNothing)
-        Call Desing_Load()
+        Call Design_Load()
 
     End Sub
 
@@ -48,7 +48,7 @@ Partial Public Class frmMain
     ''' ReLoad = True, areas.xml is rewritten and this method calls itself, so the dialog reopens
     ''' until it returns False.
     ''' </summary>
-    Private Sub Desing_Load(Optional flg As Boolean = False)
+    Private Sub Design_Load(Optional flg As Boolean = False)
         Dim bln As Boolean = flg
 
         Me.Cursor = Cursors.WaitCursor
@@ -91,7 +91,7 @@ Partial Public Class frmMain
                 ds.Tables.Add(dt)
                 ds.WriteXml(gPath & "dyn\areas.xml")
             End Using
-            Call Desing_Load(True)
+            Call Design_Load(True)
         End If
 
         Me.Cursor = Cursors.Default

@@ -156,7 +156,7 @@ Public Class CsvWrite
         If Not Me.disposedValue Then
             If sw IsNot Nothing Then
                 sw.Close()
-                Call CType(sw, IDisposable).Dispose()
+                sw.Dispose()
             End If
         End If
         Me.disposedValue = True

@@ -16,7 +16,7 @@ Partial Public Class frmMain
         Dim strWhere As String = ""
         Dim conn As System.Data.OleDb.OleDbConnection = Nothing
         ' 最大CondID
-        Dim xCount As Integer = 0
+        Dim maxCondID As Integer = 0
         Dim sTable1 As System.Data.DataTable = Nothing
         Dim sTable2 As System.Data.DataTable = Nothing
         Dim sTable4 As System.Data.DataTable = Nothing
@@ -32,7 +32,7 @@ Partial Public Class frmMain
 
             For Each dr1 In sTable1.Rows
                 ' If the set has no conditions, MAX returns NULL. That NULL reads as an empty
-                ' string and leads to xCount = 0.
+                ' string and leads to maxCondID = 0.
                 strWhere = "SELECT MAX(CondID) AS COND_MAX FROM SearchConditions WHERE SetID = " & dr1.Item("SetID").ToString
                 sTable2 = clsDB.GetDataFromSql(conn, strWhere)
                 Try
@@ -40,15 +40,15 @@ Partial Public Class frmMain
                         If sTable2.Rows.Count > 0 Then
                             If sTable2.Rows.Item(0).Item(0).ToString <> "" Then
                                 ' The string is converted implicitly to Integer.
-                                xCount = sTable2.Rows.Item(0).Item(0).ToString
+                                maxCondID = sTable2.Rows.Item(0).Item(0).ToString
                             Else
-                                xCount = 0
+                                maxCondID = 0
                             End If
                         Else
-                            xCount = 0
+                            maxCondID = 0
                         End If
                     Else
-                        xCount = 0
+                        maxCondID = 0
                     End If
                 Catch ex As Exception
                     Throw ex
@@ -74,7 +74,7 @@ Partial Public Class frmMain
                             ' CondID may hold several rows. Those rows are treated as one group:
                             ' type 5, 8 and 9 rows are collected across the group and turned into
                             ' clauses after the inner loop. CondIDs with no rows are skipped.
-                            For d As Integer = 0 To xCount
+                            For d As Integer = 0 To maxCondID
                                 d1 = Nothing
                                 d1 = sTable2.Select("CondID = " & d)
                                 If d1.Length > 0 Then
@@ -272,22 +272,22 @@ Partial Public Class frmMain
                                         End If
                                     End If
                                     If KodawariID IsNot Nothing Then
-                                        For Each dr3 As Integer In KodawariID
+                                        For Each kodawari As Integer In KodawariID
                                             ' Every chosen ID must be present, joined with AND.
                                             ' The column holds pipe-delimited IDs, so a value like
                                             ' |3|7| matches LIKE '%|3|%'.
-                                            strWhere = strWhere & " AND " & KeyKen & " LIKE '%|" & dr3.ToString & "|%'"
+                                            strWhere = strWhere & " AND " & KeyKen & " LIKE '%|" & kodawari.ToString & "|%'"
                                         Next
                                     End If
                                     If TokuchouID IsNot Nothing Then
                                         Dim tokStr As String = ""
-                                        For Each dr3 As String In TokuchouID
+                                        For Each tokuchou As String In TokuchouID
                                             If tokStr <> "" Then
                                                 tokStr = tokStr & " OR "
                                             End If
                                             ' Multiple-check values are joined with OR, so a
                                             ' property matching any one of them passes.
-                                            tokStr = tokStr & KeyKen & " = '" & EscapeSqlText(dr3) & "'"
+                                            tokStr = tokStr & KeyKen & " = '" & EscapeSqlText(tokuchou) & "'"
                                         Next
                                         If tokStr <> "" Then
                                             strWhere = strWhere & " AND (" & tokStr & ")"

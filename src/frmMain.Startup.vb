@@ -440,7 +440,7 @@ Partial Public Class frmMain
             End If
             ' backcount is reset to 1 on every start that reaches this line. A value below 1 is
             ' only seen when something else lowered it between starts.
-            cEnc.FileWrite(gPath & "dyn\date\backcount", CStr(1), False)
+            cEnc.FileWrite(gPath & "dyn\date\backcount", CStr(BackCount), False)
 
         Catch ex As Exception
             ' The log tag reads frmMain_Load even though this handler runs on Shown.

@@ -30,7 +30,7 @@ Partial Public Class frmMain
             Dim ns_mode As Boolean
 
             '### ネットワーク復旧後のアップロード対応 mod start 20130311 ###
-            Dim t_ok As Boolean = False
+            Dim t_ng As Boolean = False
 
             ' The srv_check marker blocks all output until the settings are saved again. Nothing
             ' has been written when this check runs.
@@ -55,7 +55,7 @@ Partial Public Class frmMain
                         set_ds.Tables("sql").Rows(0).Item("ps").ToString = "" Or _
                         set_ds.Tables("ssl").Rows(0).Item(0).ToString = "" Then
 
-                        t_ok = True
+                        t_ng = True
                     End If
 
                 Catch ex As Exception
@@ -69,10 +69,10 @@ Partial Public Class frmMain
                 End Try
 
             Else
-                t_ok = True
+                t_ng = True
             End If
 
-            If t_ok Then
+            If t_ng Then
                 MsgBox("サーバ設定が不足しています。" & vbNewLine & "出力を中止しました。", MsgBoxStyle.Exclamation, "出力中止")
                 Exit Sub
             End If
@@ -137,7 +137,7 @@ Partial Public Class frmMain
 
             Try
 
-                Dim tentative_dt As DataTable = Nothing
+                Dim bukken_dt As DataTable = Nothing
                 Dim images_dt As DataTable = Nothing
                 Dim setudo_dt As DataTable = Nothing
                 Dim syohiyou_dt As DataTable = Nothing
@@ -156,14 +156,14 @@ Partial Public Class frmMain
                     sql = sql & " AND 編集日 > #" & last_update.ToString("yyyy/MM/dd HH:mm:ss") & "#"
                 End If
 
-                tentative_dt = clsDB.GetDataFromSql(conn, sql)
+                bukken_dt = clsDB.GetDataFromSql(conn, sql)
 
-                If tentative_dt IsNot Nothing Then
-                    If tentative_dt.Rows.Count > 0 Then
+                If bukken_dt IsNot Nothing Then
+                    If bukken_dt.Rows.Count > 0 Then
                         'CSVファイルオープン(新規作成)
                         bukken = New CsvWrite(gPath & "dyn\data\bukken.csv", False)
 
-                        For Each row As System.Data.DataRow In tentative_dt.Rows
+                        For Each row As System.Data.DataRow In bukken_dt.Rows
 
                             bukken.write(CreateBukkenLine(row, conn))
 
@@ -228,9 +228,9 @@ Partial Public Class frmMain
 
                     End If
                 End If
-                tentative_dt.Clear()
-                tentative_dt.Dispose()
-                tentative_dt = Nothing
+                bukken_dt.Clear()
+                bukken_dt.Dispose()
+                bukken_dt = Nothing
 
             Catch ex As Exception
                 Throw ex
@@ -444,14 +444,14 @@ Partial Public Class frmMain
                 recommend_mst = clsDB.GetDataFromSql(conn, "SELECT * FROM Recommend ORDER BY Sort_no")
                 If recommend_mst IsNot Nothing Then
                     If recommend_mst.Rows.Count > 0 Then
-                        Dim c_c As New CsvWrite(gPath & "dyn\data\recommend.csv", False)
+                        Dim r_c As New CsvWrite(gPath & "dyn\data\recommend.csv", False)
 
                         Try
-                            c_c.write(CreateRecommendLine(recommend_mst))
+                            r_c.write(CreateRecommendLine(recommend_mst))
                         Catch ex As Exception
                             Throw ex
                         Finally
-                            c_c.Dispose()
+                            r_c.Dispose()
                         End Try
                     End If
                 End If

@@ -20,7 +20,7 @@ Public Class frmMsgBox
         msg = "地域・地区で環境を構築します。" & vbCrLf & _
                                                 "よろしいですか？"
         If MsgBox(msg, MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "設定確認") = MsgBoxResult.Yes Then
-            ' No means area and station.
+            ' No means 地域・地区.
             Me.DialogResult = Windows.Forms.DialogResult.No
             Me.Close()
         End If
