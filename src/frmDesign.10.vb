@@ -333,7 +333,6 @@ Partial Public Class frmDesign
         ' detail_info部を生成し、プレビューに反映
         '--------------------------------------------------
         Dim Buf As String = ""
-        Dim BufScript As String = ""
 
         Dim tar As Integer = 0
 

@@ -12,65 +12,64 @@ Partial Public Class frmDesign
         ' placeholder missing from a template is simply not replaced, and a template file that
         ' cannot be read stops the whole save.
         Dim CssStr As String = ""
-        Dim CommonCss As String = ""
 
         Try
             'common.css関係の処理
-            CommonCss = cEnc.FileRead(gPath & "dyn\css\common.css", False)
+            CssStr = cEnc.FileRead(gPath & "dyn\css\common.css", False)
 
             'テンプレート内の置換処理
-            CommonCss = Replace(CommonCss, "[[ %hmback% ]]", ccMenuBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %hmback% ]]", ccMenuBack.txtColor.Text)
             ' hmback2 is derived from the same menu colour through SubColor, so changing the menu
             ' colour changes both values.
-            CommonCss = Replace(CommonCss, "[[ %hmback2% ]]", SubColor(ccMenuBack.txtColor.Text))
+            CssStr = Replace(CssStr, "[[ %hmback2% ]]", SubColor(ccMenuBack.txtColor.Text))
 
-            CommonCss = Replace(CommonCss, "[[ %hmfont% ]]", ccMenuFont.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %acfont% ]]", ccAccount.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %actfont% ]]", ccActFont.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %nextfont% ]]", ccNextFont.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %fontcolor% ]]", ccAllFont.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %fonttype% ]]", txtAllFont.Text)
+            CssStr = Replace(CssStr, "[[ %hmfont% ]]", ccMenuFont.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %acfont% ]]", ccAccount.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %actfont% ]]", ccActFont.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %nextfont% ]]", ccNextFont.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %fontcolor% ]]", ccAllFont.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %fonttype% ]]", txtAllFont.Text)
             ' The decimal is written without a unit, so 12 becomes "12". Any unit must already be
             ' in the template.
-            CommonCss = Replace(CommonCss, "[[ %fontsize% ]]", nmcAllFont.Value.ToString)
-            CommonCss = Replace(CommonCss, "[[ %unback% ]]", ccHeadUnder.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %fontsize% ]]", nmcAllFont.Value.ToString)
+            CssStr = Replace(CssStr, "[[ %unback% ]]", ccHeadUnder.txtColor.Text)
             ' unback2 is derived from the under-header colour in the same way as hmback2.
-            CommonCss = Replace(CommonCss, "[[ %unback2% ]]", SubColor(ccHeadUnder.txtColor.Text))
-            CommonCss = Replace(CommonCss, "[[ %consborder% ]]", ccSimpleBorder.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %pricecolor% ]]", ccPriceFont.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %unback2% ]]", SubColor(ccHeadUnder.txtColor.Text))
+            CssStr = Replace(CssStr, "[[ %consborder% ]]", ccSimpleBorder.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %pricecolor% ]]", ccPriceFont.txtColor.Text)
 
-            CommonCss = Replace(CommonCss, "[[ %otherborder% ]]", ccOtherBorder.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %otherborder% ]]", ccOtherBorder.txtColor.Text)
 
-            cEnc.FileWrite(gPath & "dyn\work\p\css\common.css", CommonCss, False)
+            cEnc.FileWrite(gPath & "dyn\work\p\css\common.css", CssStr, False)
 
             '区切り線用cssの処理
-            CommonCss = cEnc.FileRead(gPath & "dyn\css\line.css", False)
+            CssStr = cEnc.FileRead(gPath & "dyn\css\line.css", False)
 
-            CommonCss = Replace(CommonCss, "[[ %enback% ]]", ccEnsenBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %enfont% ]]", ccEnsenFont.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %enfontsize% ]]", nmcEnsenFont.Value.ToString)
+            CssStr = Replace(CssStr, "[[ %enback% ]]", ccEnsenBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %enfont% ]]", ccEnsenFont.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %enfontsize% ]]", nmcEnsenFont.Value.ToString)
 
-            cEnc.FileWrite(gPath & "dyn\work\p\css\line.css", CommonCss, False)
+            cEnc.FileWrite(gPath & "dyn\work\p\css\line.css", CssStr, False)
 
             'column_cond用cssの処理
-            CommonCss = cEnc.FileRead(gPath & "dyn\css\cond.css", False)
+            CssStr = cEnc.FileRead(gPath & "dyn\css\cond.css", False)
 
-            CommonCss = Replace(CommonCss, "[[ %condback% ]]", ccSearchBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %condback% ]]", ccSearchBack.txtColor.Text)
 
-            cEnc.FileWrite(gPath & "dyn\work\p\css\cond.css", CommonCss, False)
+            cEnc.FileWrite(gPath & "dyn\work\p\css\cond.css", CssStr, False)
 
             '一覧・項目用css処理
-            CommonCss = cEnc.FileRead(gPath & "dyn\css\list.css", False)
+            CssStr = cEnc.FileRead(gPath & "dyn\css\list.css", False)
 
-            CommonCss = Replace(CommonCss, "[[ %sortback% ]]", ccSortBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %itemback% ]]", ccItemBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %chkback% ]]", ccSelectBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %iconback% ]]", ccIconBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %hoverback% ]]", ccHoverBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %listborder% ]]", ccListBorder.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %sortback% ]]", ccSortBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %itemback% ]]", ccItemBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %chkback% ]]", ccSelectBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %iconback% ]]", ccIconBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %hoverback% ]]", ccHoverBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %listborder% ]]", ccListBorder.txtColor.Text)
             ' pricecolor is also filled in common.css and detail.css. All three templates take it
             ' from ccPriceFont.
-            CommonCss = Replace(CommonCss, "[[ %pricecolor% ]]", ccPriceFont.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %pricecolor% ]]", ccPriceFont.txtColor.Text)
 
             Dim i, j As Integer
             For i = 0 To 4
@@ -80,38 +79,38 @@ Partial Public Class frmDesign
                     ' DsListHead must have at least five tables, each with a fourth row and seven
                     ' columns. Otherwise the lookup throws, the error is logged, and the save
                     ' stops.
-                    CommonCss = Replace(CommonCss, "[[ %col" & i & j & "_width% ]]", DsListHead.Tables(i).Rows(3)(j - 1).ToString)
+                    CssStr = Replace(CssStr, "[[ %col" & i & j & "_width% ]]", DsListHead.Tables(i).Rows(3)(j - 1).ToString)
                 Next
             Next
 
-            CommonCss = Replace(CommonCss, "[[ %themeback% ]]", ccThemeBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %themefont% ]]", ccThemeFont.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %themeborder% ]]", ccThemeBorder.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %themefontsize% ]]", nmcThemeFont.Value.ToString)
+            CssStr = Replace(CssStr, "[[ %themeback% ]]", ccThemeBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %themefont% ]]", ccThemeFont.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %themeborder% ]]", ccThemeBorder.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %themefontsize% ]]", nmcThemeFont.Value.ToString)
 
-            cEnc.FileWrite(gPath & "dyn\work\p\css\list.css", CommonCss, False)
+            cEnc.FileWrite(gPath & "dyn\work\p\css\list.css", CssStr, False)
 
             '個別用css処理
-            CommonCss = cEnc.FileRead(gPath & "dyn\css\detail.css", False)
+            CssStr = cEnc.FileRead(gPath & "dyn\css\detail.css", False)
 
             ' fonttype comes from the same text box as in common.css, so both stylesheets share
             ' one font setting.
-            CommonCss = Replace(CommonCss, "[[ %fonttype% ]]", txtAllFont.Text)
-            CommonCss = Replace(CommonCss, "[[ %hupback% ]]", ccUpperHeadBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %hupitemback% ]]", ccUpperItemBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %hupborder% ]]", ccUpperBorder.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %hupstback% ]]", ccEmphasisBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %hupstborder% ]]", ccEmphasisBorder.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %hupstfont% ]]", ccEmphasisFont.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %goodborder% ]]", ccGoodBorder.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %hunback% ]]", ccUnderBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %hunborder% ]]", ccUnderBorder.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %mapborder% ]]", ccMapBorder.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %inqback% ]]", ccInquiryBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %inqborder% ]]", ccInquiryBorder.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %collback% ]]", ccDetCollectBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %singleback% ]]", ccDetSingleBack.txtColor.Text)
-            CommonCss = Replace(CommonCss, "[[ %pricecolor% ]]", ccPriceFont.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %fonttype% ]]", txtAllFont.Text)
+            CssStr = Replace(CssStr, "[[ %hupback% ]]", ccUpperHeadBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %hupitemback% ]]", ccUpperItemBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %hupborder% ]]", ccUpperBorder.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %hupstback% ]]", ccEmphasisBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %hupstborder% ]]", ccEmphasisBorder.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %hupstfont% ]]", ccEmphasisFont.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %goodborder% ]]", ccGoodBorder.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %hunback% ]]", ccUnderBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %hunborder% ]]", ccUnderBorder.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %mapborder% ]]", ccMapBorder.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %inqback% ]]", ccInquiryBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %inqborder% ]]", ccInquiryBorder.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %collback% ]]", ccDetCollectBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %singleback% ]]", ccDetSingleBack.txtColor.Text)
+            CssStr = Replace(CssStr, "[[ %pricecolor% ]]", ccPriceFont.txtColor.Text)
 
             Dim k, m As Integer
             For k = 0 To 4
@@ -120,18 +119,18 @@ Partial Public Class frmDesign
                     ' "[[ %col41_width% ]]" and reads column 0 of row 3 in DsDetailHead table 4.
                     ' The keys can repeat the list.css ones because each template is filled
                     ' separately.
-                    CommonCss = Replace(CommonCss, "[[ %col" & k & m & "_width% ]]", DsDetailHead.Tables(k).Rows(3)(m - 1).ToString)
+                    CssStr = Replace(CssStr, "[[ %col" & k & m & "_width% ]]", DsDetailHead.Tables(k).Rows(3)(m - 1).ToString)
                 Next
             Next
 
-            cEnc.FileWrite(gPath & "dyn\work\p\css\detail.css", CommonCss, False)
+            cEnc.FileWrite(gPath & "dyn\work\p\css\detail.css", CssStr, False)
 
             'list_map.cssの生成
-            CommonCss = cEnc.FileRead(gPath & "dyn\css\list_map.css", False)
+            CssStr = cEnc.FileRead(gPath & "dyn\css\list_map.css", False)
 
             ' list_map.css has no placeholders and is copied unchanged, so the work folder holds
             ' the full set of stylesheets.
-            cEnc.FileWrite(gPath & "dyn\work\p\css\list_map.css", CommonCss, False)
+            cEnc.FileWrite(gPath & "dyn\work\p\css\list_map.css", CssStr, False)
 
         Catch ex As Exception
             cLog.WriteLog("【エラー】【CssSet】" & ex.Message)

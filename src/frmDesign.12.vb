@@ -219,7 +219,7 @@ Partial Public Class frmDesign
     '列幅計算
     Private Sub ListWidthCount(width As Integer, dgv As DataGridView, obj As Label)
 
-        Dim int As Integer = 0
+        Dim sumWidth As Integer = 0
         
         Try
 
@@ -229,14 +229,14 @@ Partial Public Class frmDesign
             For i As Integer = 0 To dgv.Columns.Count - 1
 
                 Try
-                    int += CType(dgv.Rows(3).Cells(i).Value.ToString, Integer)
+                    sumWidth += CType(dgv.Rows(3).Cells(i).Value.ToString, Integer)
                 Catch ex As Exception
                 End Try
                 
             Next
-            obj.Text = "列幅系：" & int & "px"
+            obj.Text = "列幅系：" & sumWidth & "px"
 
-            If int > width Then
+            If sumWidth > width Then
                 obj.ForeColor = Color.Red
             Else
                 obj.ForeColor = Color.Green
@@ -582,7 +582,7 @@ Public Class dgvDropDownCells
     Private Sub grdItem_Enter(sender As Object, e As EventArgs) Handles _dgvItem.Enter
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
 
-        AddHandler dgv.MouseDown, AddressOf AddGridMouseEvent
+        AddHandler dgv.MouseDown, AddressOf FirstGridMouseDown
         AddHandler dgv.CellEnter, AddressOf AddCellEnterEvent
 
     End Sub
@@ -594,7 +594,7 @@ Public Class dgvDropDownCells
     Private Sub grdItem_Leave(sender As Object, e As EventArgs) Handles _dgvItem.Leave
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
 
-        RemoveHandler dgv.MouseDown, AddressOf AddGridMouseEvent
+        RemoveHandler dgv.MouseDown, AddressOf FirstGridMouseDown
         RemoveHandler dgv.CellEnter, AddressOf AddCellEnterEvent
         RemoveHandler dgv.CellEnter, AddressOf ShowDropDown
 
@@ -603,12 +603,12 @@ Public Class dgvDropDownCells
 
     End Sub
 
-    Private Sub AddGridMouseEvent(sender As Object, e As MouseEventArgs)
+    Private Sub FirstGridMouseDown(sender As Object, e As MouseEventArgs)
 
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
         Dim hti As DataGridView.HitTestInfo
 
-        RemoveHandler dgv.MouseDown, AddressOf AddGridMouseEvent
+        RemoveHandler dgv.MouseDown, AddressOf FirstGridMouseDown
 
         If e.Button = MouseButtons.Left Then
             hti = dgv.HitTest(e.X, e.Y)

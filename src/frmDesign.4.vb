@@ -152,12 +152,12 @@ Partial Public Class frmDesign
             ' 1080 and window 604 give 476 / 2 = 238. A saved position is clamped so the whole
             ' window lies on the primary screen, which also pulls back a window last closed on
             ' another monitor.
-            Dim ScreenHeight As Rectangle = Screen.PrimaryScreen.Bounds
-            Dim nHeight As Integer = ScreenHeight.Height - WindowHeight
-            Dim nWidth As Integer = ScreenHeight.Width - WindowWidth
+            Dim ScreenBounds As Rectangle = Screen.PrimaryScreen.Bounds
+            Dim nHeight As Integer = ScreenBounds.Height - WindowHeight
+            Dim nWidth As Integer = ScreenBounds.Width - WindowWidth
             If nHeight < 0 Then
-                Me.Height = ScreenHeight.Height
-                WindowHeight = ScreenHeight.Height
+                Me.Height = ScreenBounds.Height
+                WindowHeight = ScreenBounds.Height
                 WindowPosH = 0
             Else
                 If DsDesignState.Tables(DesignState).Columns("window_hpos") Is Nothing Then
@@ -167,13 +167,13 @@ Partial Public Class frmDesign
                 WindowPosH = DsDesignState.Tables(DesignState).Rows(0).Item("window_hpos")
                 If WindowPosH < 0 Then
                     WindowPosH = 0
-                ElseIf WindowPosH + WindowHeight > ScreenHeight.Height Then
-                    WindowPosH = ScreenHeight.Height - WindowHeight
+                ElseIf WindowPosH + WindowHeight > ScreenBounds.Height Then
+                    WindowPosH = ScreenBounds.Height - WindowHeight
                 End If
             End If
             If nWidth < 0 Then
-                Me.Width = ScreenHeight.Width
-                WindowWidth = ScreenHeight.Width
+                Me.Width = ScreenBounds.Width
+                WindowWidth = ScreenBounds.Width
                 WindowPosW = 0
             Else
                 If DsDesignState.Tables(DesignState).Columns("window_wpos") Is Nothing Then
@@ -183,8 +183,8 @@ Partial Public Class frmDesign
                 WindowPosW = DsDesignState.Tables(DesignState).Rows(0).Item("window_wpos")
                 If WindowPosW < 0 Then
                     WindowPosW = 0
-                ElseIf WindowPosW + WindowWidth > ScreenHeight.Width Then
-                    WindowPosW = ScreenHeight.Width - WindowWidth
+                ElseIf WindowPosW + WindowWidth > ScreenBounds.Width Then
+                    WindowPosW = ScreenBounds.Width - WindowWidth
                 End If
             End If
             Me.SetDesktopLocation(WindowPosW, WindowPosH)
@@ -276,10 +276,10 @@ Partial Public Class frmDesign
             DsDesignState.Tables(DesignState).Rows(0).Item("headsync_smf") = chkSyncHead3.Checked.ToString
             DsDesignState.Tables(DesignState).Rows(0).Item("headsync_det_smf") = chkSyncHead4.Checked.ToString
             DsDesignState.Tables(DesignState).Rows(0).Item("orientation") = SplitOrientation.ToString
-            ' A minimised form is saved as 0 (FormWindowState.Normal) so it never reopens
+            ' A minimised form is saved as FormWindowState.Normal so it never reopens
             ' minimised; Maximized is kept.
             If Me.WindowState = System.Windows.Forms.FormWindowState.Minimized Then
-                DsDesignState.Tables(DesignState).Rows(0).Item("window_state") = 0
+                DsDesignState.Tables(DesignState).Rows(0).Item("window_state") = CInt(FormWindowState.Normal)
             Else
                 DsDesignState.Tables(DesignState).Rows(0).Item("window_state") = CInt(Me.WindowState)
             End If

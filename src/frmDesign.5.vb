@@ -92,7 +92,7 @@ Partial Public Class frmDesign
         ' This handler covers all five buttons, so one switch raises it for both the button turned
         ' off and the one turned on. Both calls pick the currently checked button and load the
         ' same table.
-        Dim iCount As Integer = 0
+        Dim typeIndex As Integer = 0
 
         Try
             If Loading Then
@@ -100,25 +100,25 @@ Partial Public Class frmDesign
             End If
 
             ' The checked button's position (0 to 4) is also the table index in DsListHead and
-            ' DsListItem. If no button is checked, iCount stays 0.
+            ' DsListItem. If no button is checked, typeIndex stays 0.
             Select Case True
                 Case rdbItemSyubetu1.Checked
-                    iCount = 0
+                    typeIndex = 0
                 Case rdbItemSyubetu2.Checked
-                    iCount = 1
+                    typeIndex = 1
                 Case rdbItemSyubetu3.Checked
-                    iCount = 2
+                    typeIndex = 2
                 Case rdbItemSyubetu4.Checked
-                    iCount = 3
+                    typeIndex = 3
                 Case rdbItemSyubetu5.Checked
-                    iCount = 4
+                    typeIndex = 4
             End Select
             ' The item grid is unbound before its columns are rebuilt for the new type and rebound
             ' afterwards. ItemComboSet runs only after binding, so keep this order.
             grdListItem.DataSource = Nothing            'アイテムコンボボックスバグ対策
-            ItemColumnSet(grdListItem, arrItem, 6, iCount)
-            grdListHead.DataSource = DsListHead.Tables(iCount)
-            grdListItem.DataSource = DsListItem.Tables(iCount)
+            ItemColumnSet(grdListItem, arrItem, 6, typeIndex)
+            grdListHead.DataSource = DsListHead.Tables(typeIndex)
+            grdListItem.DataSource = DsListItem.Tables(typeIndex)
             ItemComboSet(grdListItem, 6)
             RowTitleSet(grdListHead, grdListItem)
             CssSet()
@@ -221,14 +221,14 @@ Partial Public Class frmDesign
         Try
             ' DesignState data saved before this column existed lacks headsync_det. The column is
             ' added with "True" so the CBool below has a value to convert.
-            If Me.DsDesignState.Tables(Me.DesignState).Columns("headsync_det") Is Nothing = True Then
+            If Me.DsDesignState.Tables(DesignState).Columns("headsync_det") Is Nothing = True Then
                 '初期設定（旧データ用）
-                Me.DsDesignState.Tables(Me.DesignState).Columns.Add("headsync_det", Type.GetType("System.String"))
-                Me.DsDesignState.Tables(Me.DesignState).Rows(0).Item("headsync_det") = "True"
+                Me.DsDesignState.Tables(DesignState).Columns.Add("headsync_det", Type.GetType("System.String"))
+                Me.DsDesignState.Tables(DesignState).Rows(0).Item("headsync_det") = "True"
             End If
             ' CBool needs the stored text to be convertible, such as "True" or "False", or it
             ' throws.
-            Me.chkSyncHead2.Checked = CBool(Me.DsDesignState.Tables(Me.DesignState).Rows(0).Item("headsync_det").ToString())
+            Me.chkSyncHead2.Checked = CBool(Me.DsDesignState.Tables(DesignState).Rows(0).Item("headsync_det").ToString())
 
             ' DtSyubetu needs at least five rows. Row order decides which type each detail button
             ' stands for.

@@ -258,7 +258,6 @@ Partial Public Class frmDesign
     Private Function CreateDetailTop() As String
 
         Dim text01 As String = ""
-        Dim citem As String = ""
 
         Dim tar As Integer = 0
 
@@ -421,7 +420,6 @@ Partial Public Class frmDesign
     Private Function CreateDetailBottom() As String
 
         Dim text01 As String = ""
-        Dim citem As String = ""
 
         Dim tar As Integer = 0
 

@@ -367,7 +367,6 @@ Partial Public Class frmDesign
 
     Private Function CreateListSMF() As String
         Dim txt As String = ""
-        Dim tItem As String = ""
 
         Dim itemIndex As Integer = 0
         Try
@@ -536,15 +535,15 @@ rdbItemSyubetuS1.CheckedChanged, rdbItemSyubetuS2.CheckedChanged, rdbItemSyubetu
     ''' </summary>
     Private Sub CreateListSMFParts()
         Dim txt As String = ""
-        Dim sw As String = ""
+        Dim partText As String = ""
         Dim i As Integer
         Try
             txt = cEnc.FileRead(gPath & "dyn\parts\eki_info_s.txt", False)
 
             For i = 0 To 4
-                sw = ""
-                sw = ReplaceListSMF(txt, i, True)
-                cEnc.FileWrite(gPath & "dyn\work\s\parts\eki_info" & i & ".txt", sw, False)
+                partText = ""
+                partText = ReplaceListSMF(txt, i, True)
+                cEnc.FileWrite(gPath & "dyn\work\s\parts\eki_info" & i & ".txt", partText, False)
             Next
 
         Catch ex As Exception
