@@ -1146,10 +1146,10 @@ Partial Class frmDesign
         Me.tabList.Controls.Add(Me.GroupBox28)
         Me.tabList.Controls.Add(Me.GroupBox19)
         Me.tabList.Controls.Add(Me.GroupBox18)
-        Me.InitializeComponentPart2()
-        Me.InitializeComponentPart3()
-        Me.InitializeComponentPart4()
-        Me.InitializeComponentPart5()
+        Me.InitializeListToDetailTabs()
+        Me.InitializeDetailToItemTabs()
+        Me.InitializeItemToSmfTabs()
+        Me.InitializeBottomPanels()
     End Sub
 
 End Class
