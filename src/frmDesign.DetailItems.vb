@@ -7,29 +7,29 @@ Partial Public Class frmDesign
     ''' have at least five slots, or the first assignment throws.
     ''' </summary>
     Private Sub CreateItemArrayDet()
-        Dim MorH As Boolean = False
-        Dim House As Boolean = False
-        Dim Mansion As Boolean = False
-        Dim Land As Boolean = False
-        Dim Rsyubetu As Boolean = False
+        Dim fHouse As Boolean = False
+        Dim fMansion As Boolean = False
+        Dim fLand As Boolean = False
+        Dim fInvestment As Boolean = False
+        Dim fAll As Boolean = False
         Try
             For i = 0 To 4
-                MorH = False
-                House = False
-                Mansion = False
-                Land = False
-                Rsyubetu = False
+                fHouse = False
+                fMansion = False
+                fLand = False
+                fInvestment = False
+                fAll = False
                 Select Case i
                     Case 0
-                        MorH = True
+                        fHouse = True
                     Case 1
-                        House = True
+                        fMansion = True
                     Case 2
-                        Mansion = True
+                        fLand = True
                     Case 3
-                        Land = True
+                        fInvestment = True
                     Case 4
-                        Rsyubetu = True
+                        fAll = True
                 End Select
                 arrDetItem(i) = New ArrayList
                 arrDetItem(i).Add("")
@@ -62,111 +62,111 @@ Partial Public Class frmDesign
                 arrDetItem(i).Add("車3")
                 ' The flag tests below decide which fields each type offers. Adding a field means
                 ' placing it under the right condition for all five indexes.
-                If Not Mansion Then
+                If Not fLand Then
                     arrDetItem(i).Add("消費税")
                 End If
-                If House Or Rsyubetu Then
+                If fMansion Or fAll Then
                     arrDetItem(i).Add("管理費")
                     arrDetItem(i).Add("修繕積立費")
                 End If
-                If Mansion Or Rsyubetu Then
+                If fLand Or fAll Then
                     arrDetItem(i).Add("坪単価")
                 End If
-                If Land Or Rsyubetu Then
+                If fInvestment Or fAll Then
                     arrDetItem(i).Add("現状・予想")
                     arrDetItem(i).Add("利回り")
                     arrDetItem(i).Add("年間収入")
                 End If
                 arrDetItem(i).Add("物件名")
                 arrDetItem(i).Add("物件名フリガナ")
-                If House Or Rsyubetu Then
+                If fMansion Or fAll Then
                     arrDetItem(i).Add("号室")
                 End If
-                If MorH Or House Or Rsyubetu Then
+                If fHouse Or fMansion Or fAll Then
                     arrDetItem(i).Add("部屋数")
                     arrDetItem(i).Add("間取")
                     arrDetItem(i).Add("間取詳細")
                 End If
                 arrDetItem(i).Add("住所1")
                 arrDetItem(i).Add("住所2")
-                If Not Mansion Then
+                If Not fLand Then
                     arrDetItem(i).Add("西暦築年月")
                     arrDetItem(i).Add("築年数")
                 End If
                 arrDetItem(i).Add("引渡時期")
                 arrDetItem(i).Add("引渡年月")
                 arrDetItem(i).Add("現況")
-                If MorH Or Land Or Rsyubetu Then
+                If fHouse Or fInvestment Or fAll Then
                     arrDetItem(i).Add("地上階")
                     arrDetItem(i).Add("地下階")
                 End If
-                If House Then
+                If fMansion Then
                     arrDetItem(i).Add("所在階")
                 End If
-                If House Or Land Or Rsyubetu Then
+                If fMansion Or fInvestment Or fAll Then
                     arrDetItem(i).Add("階建")
                     arrDetItem(i).Add("階/階建")
                 End If
-                If Not Mansion Then
+                If Not fLand Then
                     arrDetItem(i).Add("駐車場")
                 End If
-                If House Or Rsyubetu Then
+                If fMansion Or fAll Then
                     arrDetItem(i).Add("駐車場月額")
                 End If
-                If Mansion Or Rsyubetu Then
+                If fLand Or fAll Then
                     arrDetItem(i).Add("建築条件")
                 End If
                 arrDetItem(i).Add("計測方法")
-                If Not House Then
+                If Not fMansion Then
                     arrDetItem(i).Add("土地面積")
                     arrDetItem(i).Add("土地面積(坪)")
                 End If
-                If MorH Or Land Or Rsyubetu Then
+                If fHouse Or fInvestment Or fAll Then
                     arrDetItem(i).Add("建物面積")
                     arrDetItem(i).Add("建物面積(坪)")
                 End If
-                If House Then
+                If fMansion Then
                     arrDetItem(i).Add("専有面積")
                     arrDetItem(i).Add("専有面積(坪)")
                 End If
                 arrDetItem(i).Add("私道面積")
-                If House Or Rsyubetu Then
+                If fMansion Or fAll Then
                     arrDetItem(i).Add("バルコニ面積")
                     arrDetItem(i).Add("方向")
                 End If
-                If Not House Then
+                If Not fMansion Then
                     arrDetItem(i).Add("建ぺい率1")
                     arrDetItem(i).Add("容積率1")
                 End If
                 arrDetItem(i).Add("用途地域1")
-                If Not House Then
+                If Not fMansion Then
                     arrDetItem(i).Add("建ぺい率2")
                     arrDetItem(i).Add("容積率2")
                 End If
                 arrDetItem(i).Add("用途地域2")
-                If Not House Then
+                If Not fMansion Then
                     arrDetItem(i).Add("地目")
                 End If
                 arrDetItem(i).Add("地勢")
-                If Not Mansion Then
+                If Not fLand Then
                     arrDetItem(i).Add("建物構造")
                 End If
-                If Not House Then
+                If Not fMansion Then
                     arrDetItem(i).Add("都市計画")
                 End If
                 arrDetItem(i).Add("国土法届出")
                 arrDetItem(i).Add("土地権利")
-                If Not House Then
+                If Not fMansion Then
                     arrDetItem(i).Add("借地期間年")
                     arrDetItem(i).Add("借地期間月")
                     arrDetItem(i).Add("借地期限年")
                     arrDetItem(i).Add("借地期限月")
                     arrDetItem(i).Add("借地料")
                 End If
-                If House Or (Land Or Rsyubetu) Then
+                If fMansion Or (fInvestment Or fAll) Then
                     arrDetItem(i).Add("棟総戸数")
                 End If
-                If House Or Rsyubetu Then
+                If fMansion Or fAll Then
                     arrDetItem(i).Add("管理組合")
                     arrDetItem(i).Add("管理形態")
                     arrDetItem(i).Add("管理会社")
@@ -194,15 +194,15 @@ Partial Public Class frmDesign
                 arrDetItem(i).Add("最寄施設距離")
                 arrDetItem(i).Add("建築確認番号")
                 arrDetItem(i).Add("特記事項")
-                If Land Or Rsyubetu Then
+                If fInvestment Or fAll Then
                     arrDetItem(i).Add("備考")
                 End If
                 arrDetItem(i).Add("Webコメント")
                 arrDetItem(i).Add("区分")
-                If Not House Then
+                If Not fMansion Then
                     arrDetItem(i).Add("接道状況")
                 End If
-                If Not House Then
+                If Not fMansion Then
                     arrDetItem(i).Add("接道(全て)")
                     arrDetItem(i).Add("接道種別1")
                     arrDetItem(i).Add("位置指定1")

@@ -26,30 +26,29 @@ Partial Public Class frmDesign
         '-概要---------------------------------------------
         ' detail-items(SMF版)で使用する項目制御コレクション作成
         '--------------------------------------------------
-        Dim FlgL As Boolean = False
-        Dim FlgS As Boolean = False
-        Dim FlgP As Boolean = False
-        Dim FlgI As Boolean = False
-        Dim FlgA As Boolean = False
+        Dim fHouse As Boolean = False
+        Dim fInvestment As Boolean = False
+        Dim fLand As Boolean = False
+        Dim fMansion As Boolean = False
+        Dim fAll As Boolean = False
 
         Try
             Dim loopCnt As Integer
             For loopCnt = 0 To 4
 
-                ' All flags are reset on every pass, so exactly one is true per index: 0 is L, 1
-                ' is I, 2 is P, 3 is S and 4 is A.
-                FlgL = False
-                FlgS = False
-                FlgP = False
-                FlgI = False
-                FlgA = False
+                ' All flags are reset on every pass, so exactly one is true per index.
+                fHouse = False
+                fInvestment = False
+                fLand = False
+                fMansion = False
+                fAll = False
 
                 Select Case loopCnt
-                    Case 0 : FlgL = True
-                    Case 1 : FlgI = True
-                    Case 2 : FlgP = True
-                    Case 3 : FlgS = True
-                    Case 4 : FlgA = True
+                    Case 0 : fHouse = True
+                    Case 1 : fMansion = True
+                    Case 2 : fLand = True
+                    Case 3 : fInvestment = True
+                    Case 4 : fAll = True
                 End Select
 
                 arrDetItemSMF(loopCnt) = New ArrayList
@@ -85,20 +84,20 @@ Partial Public Class frmDesign
 
                 ' The Add order below is the order shown in the combo list. Index 4 (A) takes most
                 ' optional groups, but 所在階 and 専有面積 are added only for index 1 (I).
-                If FlgP = False Then
+                If fLand = False Then
                     arrDetItemSMF(loopCnt).Add("消費税")
                 End If
 
-                If FlgI = True Or FlgA = True Then
+                If fMansion = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("管理費")
                     arrDetItemSMF(loopCnt).Add("修繕積立費")
                 End If
 
-                If FlgP = True Or FlgA = True Then
+                If fLand = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("坪単価")
                 End If
 
-                If FlgS = True Or FlgA = True Then
+                If fInvestment = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("現状・予想")
                     arrDetItemSMF(loopCnt).Add("利回り")
                     arrDetItemSMF(loopCnt).Add("年間収入")
@@ -107,11 +106,11 @@ Partial Public Class frmDesign
                 arrDetItemSMF(loopCnt).Add("物件名")
                 arrDetItemSMF(loopCnt).Add("物件名フリガナ")
 
-                If FlgI = True Or FlgA = True Then
+                If fMansion = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("号室")
                 End If
 
-                If FlgL = True Or FlgI = True Or FlgA = True Then
+                If fHouse = True Or fMansion = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("部屋数")
                     arrDetItemSMF(loopCnt).Add("間取")
                     arrDetItemSMF(loopCnt).Add("間取詳細")
@@ -120,7 +119,7 @@ Partial Public Class frmDesign
                 arrDetItemSMF(loopCnt).Add("住所1")
                 arrDetItemSMF(loopCnt).Add("住所2")
 
-                If FlgP = False Then
+                If fLand = False Then
                     arrDetItemSMF(loopCnt).Add("西暦築年月")
                     arrDetItemSMF(loopCnt).Add("築年数")
                 End If
@@ -130,85 +129,85 @@ Partial Public Class frmDesign
                 arrDetItemSMF(loopCnt).Add("現況")
 
 
-                If FlgL = True Or FlgS = True Or FlgA = True Then
+                If fHouse = True Or fInvestment = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("地上階")
                     arrDetItemSMF(loopCnt).Add("地下階")
                 End If
 
-                If FlgI = True Then
+                If fMansion = True Then
                     arrDetItemSMF(loopCnt).Add("所在階")
                 End If
 
-                If FlgI = True Or FlgS = True Or FlgA = True Then
+                If fMansion = True Or fInvestment = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("階建")
                     arrDetItemSMF(loopCnt).Add("階/階建")
                 End If
 
-                If FlgP = False Then
+                If fLand = False Then
                     arrDetItemSMF(loopCnt).Add("駐車場")
                 End If
 
-                If FlgI = True Or FlgA = True Then
+                If fMansion = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("駐車場月額")
                 End If
 
-                If FlgP = True Or FlgA = True Then
+                If fLand = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("建築条件")
                 End If
 
                 arrDetItemSMF(loopCnt).Add("計測方法")
 
-                If FlgI = False Then
+                If fMansion = False Then
                     arrDetItemSMF(loopCnt).Add("土地面積")
                     arrDetItemSMF(loopCnt).Add("土地面積(坪)")
                 End If
 
-                If FlgL = True Or FlgS = True Or FlgA = True Then
+                If fHouse = True Or fInvestment = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("建物面積")
                     arrDetItemSMF(loopCnt).Add("建物面積(坪)")
                 End If
 
-                If FlgI = True Then
+                If fMansion = True Then
                     arrDetItemSMF(loopCnt).Add("専有面積")
                     arrDetItemSMF(loopCnt).Add("専有面積(坪)")
                 End If
 
                 arrDetItemSMF(loopCnt).Add("私道面積")
 
-                If FlgI = True Or FlgA = True Then
+                If fMansion = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("バルコニ面積")
                     arrDetItemSMF(loopCnt).Add("方向")
                 End If
 
-                If FlgI = False Then
+                If fMansion = False Then
                     arrDetItemSMF(loopCnt).Add("建ぺい率1")
                     arrDetItemSMF(loopCnt).Add("容積率1")
                 End If
 
                 arrDetItemSMF(loopCnt).Add("用途地域1")
 
-                If FlgI = False Then
+                If fMansion = False Then
                     arrDetItemSMF(loopCnt).Add("建ぺい率2")
                     arrDetItemSMF(loopCnt).Add("容積率2")
                 End If
 
                 arrDetItemSMF(loopCnt).Add("用途地域2")
 
-                If FlgI = False Then
+                If fMansion = False Then
                     arrDetItemSMF(loopCnt).Add("地目")
                 End If
 
-                If FlgP = False Then
+                If fLand = False Then
                     arrDetItemSMF(loopCnt).Add("建物構造")
                 End If
-                If FlgI = False Then
+                If fMansion = False Then
                     arrDetItemSMF(loopCnt).Add("都市計画")
                 End If
                 arrDetItemSMF(loopCnt).Add("国土法届出")
 
                 arrDetItemSMF(loopCnt).Add("土地権利")
 
-                If FlgI = False Then
+                If fMansion = False Then
                     arrDetItemSMF(loopCnt).Add("借地期間年")
                     arrDetItemSMF(loopCnt).Add("借地期間月")
                     arrDetItemSMF(loopCnt).Add("借地期限年")
@@ -216,11 +215,11 @@ Partial Public Class frmDesign
                     arrDetItemSMF(loopCnt).Add("借地料")
                 End If
 
-                If FlgI = True Or FlgS = True Or FlgA = True Then
+                If fMansion = True Or fInvestment = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("棟総戸数")
                 End If
 
-                If FlgI = True Or FlgA = True Then
+                If fMansion = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("管理組合")
                     arrDetItemSMF(loopCnt).Add("管理形態")
                     arrDetItemSMF(loopCnt).Add("管理会社")
@@ -259,7 +258,7 @@ Partial Public Class frmDesign
                 arrDetItemSMF(loopCnt).Add("建築確認番号")
                 arrDetItemSMF(loopCnt).Add("特記事項")
 
-                If FlgS = True Or FlgA = True Then
+                If fInvestment = True Or fAll = True Then
                     arrDetItemSMF(loopCnt).Add("備考")
                 End If
 
@@ -268,11 +267,11 @@ Partial Public Class frmDesign
 
                 arrDetItemSMF(loopCnt).Add("区分")
 
-                If FlgI = False Then
+                If fMansion = False Then
                     arrDetItemSMF(loopCnt).Add("接道状況")
                 End If
 
-                If FlgI = False Then
+                If fMansion = False Then
                     '接道
                     arrDetItemSMF(loopCnt).Add("接道(全て)")
                     arrDetItemSMF(loopCnt).Add("接道種別1")

@@ -122,36 +122,36 @@ Partial Public Class frmDesign
     End Sub
 
     Private Sub CreateItemArrayListSMF()
-        Dim bUri As Boolean = False
-        Dim bRen As Boolean = False
-        Dim bUriK As Boolean = False
-        Dim bRenS As Boolean = False
-        Dim bAll As Boolean = False
+        Dim fHouse As Boolean = False
+        Dim fMansion As Boolean = False
+        Dim fLand As Boolean = False
+        Dim fInvestment As Boolean = False
+        Dim fAll As Boolean = False
         Dim i As Integer
 
         Try
-            ' Exactly one flag is set per index, and all are reset on each pass. Index 4 (bAll)
-            ' gets most optional fields, but not those gated only on bRen, such as 所在階 and 専有面積.
-            ' It still gets every bRen = False field, such as 土地面積 and 建ぺい率1.
+            ' Exactly one flag is set per index, and all are reset on each pass. Index 4 (fAll)
+            ' gets most optional fields, but not those gated only on fMansion, such as 所在階 and 専有面積.
+            ' It still gets every fMansion = False field, such as 土地面積 and 建ぺい率1.
             For i = 0 To 4
 
-                bUri = False
-                bRen = False
-                bUriK = False
-                bRenS = False
-                bAll = False
+                fHouse = False
+                fMansion = False
+                fLand = False
+                fInvestment = False
+                fAll = False
 
                 Select Case i
                     Case 0 '売買物件
-                        bUri = True
+                        fHouse = True
                     Case 1 '売買マンション
-                        bRen = True
+                        fMansion = True
                     Case 2 '売買土地
-                        bUriK = True
+                        fLand = True
                     Case 3 '賃貸物件
-                        bRenS = True
+                        fInvestment = True
                     Case 4 '項目多数考慮タイプ
-                        bAll = True
+                        fAll = True
                 End Select
 
                 ' arrListItemSMF must already be sized for indexes 0 to 4; this method only fills
@@ -189,110 +189,110 @@ Partial Public Class frmDesign
                 arrListItemSMF(i).Add("バス3")
                 arrListItemSMF(i).Add("徒歩3")
                 arrListItemSMF(i).Add("車3")
-                ' Index 2 (bUriK) leaves out 消費税, 西暦築年月, 築年数, 駐車場 and 建物構造.
-                If bUriK = False Then
+                ' Index 2 (fLand) leaves out 消費税, 西暦築年月, 築年数, 駐車場 and 建物構造.
+                If fLand = False Then
                     arrListItemSMF(i).Add("消費税")
                 End If
-                If bRen = True Or bAll = True Then
+                If fMansion = True Or fAll = True Then
                     arrListItemSMF(i).Add("管理費")
                     arrListItemSMF(i).Add("修繕積立費")
                 End If
-                If bUriK = True Or bAll = True Then
+                If fLand = True Or fAll = True Then
                     arrListItemSMF(i).Add("坪単価")
                 End If
-                If bRenS = True Or bAll = True Then
+                If fInvestment = True Or fAll = True Then
                     arrListItemSMF(i).Add("現状・予想")
                     arrListItemSMF(i).Add("利回り")
                     arrListItemSMF(i).Add("年間収入")
                 End If
                 arrListItemSMF(i).Add("物件名")
                 arrListItemSMF(i).Add("物件名フリガナ")
-                If bRen = True Or bAll = True Then
+                If fMansion = True Or fAll = True Then
                     arrListItemSMF(i).Add("号室")
                 End If
-                If bUri = True Or bRen = True Or bAll = True Then
+                If fHouse = True Or fMansion = True Or fAll = True Then
                     arrListItemSMF(i).Add("部屋数")
                     arrListItemSMF(i).Add("間取")
                     arrListItemSMF(i).Add("間取詳細")
                 End If
                 arrListItemSMF(i).Add("住所1")
                 arrListItemSMF(i).Add("住所2")
-                If bUriK = False Then
+                If fLand = False Then
                     arrListItemSMF(i).Add("西暦築年月")
                     arrListItemSMF(i).Add("築年数")
                 End If
                 arrListItemSMF(i).Add("現況")
-                If bUri = True Or bRenS = True Or bAll = True Then
+                If fHouse = True Or fInvestment = True Or fAll = True Then
                     arrListItemSMF(i).Add("地上階")
                     arrListItemSMF(i).Add("地下階")
                 End If
-                If bRen = True Then
+                If fMansion = True Then
                     arrListItemSMF(i).Add("所在階")
                 End If
-                If bRen = True Or bRenS = True Or bAll = True Then
+                If fMansion = True Or fInvestment = True Or fAll = True Then
                     arrListItemSMF(i).Add("階建")
                     arrListItemSMF(i).Add("階/階建")
                 End If
-                If bUriK = False Then
+                If fLand = False Then
                     arrListItemSMF(i).Add("駐車場")
                 End If
-                If bRen = True Or bAll = True Then
+                If fMansion = True Or fAll = True Then
                     arrListItemSMF(i).Add("駐車場月額")
                 End If
-                If bUriK = True Or bAll = True Then
+                If fLand = True Or fAll = True Then
                     arrListItemSMF(i).Add("建築条件")
                 End If
                 arrListItemSMF(i).Add("計測方法")
-                ' bRen = False covers every index except 1.
-                If bRen = False Then
+                ' fMansion = False covers every index except 1.
+                If fMansion = False Then
                     arrListItemSMF(i).Add("土地面積")
                     arrListItemSMF(i).Add("土地面積(坪)")
                 End If
-                If bUri = True Or bRenS = True Or bAll = True Then
+                If fHouse = True Or fInvestment = True Or fAll = True Then
                     arrListItemSMF(i).Add("建物面積")
                     arrListItemSMF(i).Add("建物面積(坪)")
                 End If
-                If bRen = True Then
+                If fMansion = True Then
                     arrListItemSMF(i).Add("専有面積")
                     arrListItemSMF(i).Add("専有面積(坪)")
                 End If
                 arrListItemSMF(i).Add("私道面積")
-                If bRen = True Or bAll = True Then
+                If fMansion = True Or fAll = True Then
                     arrListItemSMF(i).Add("バルコニ面積")
                     arrListItemSMF(i).Add("方向")
                 End If
-                If bRen = False Then
+                If fMansion = False Then
                     arrListItemSMF(i).Add("建ぺい率1")
                     arrListItemSMF(i).Add("容積率1")
                 End If
                 arrListItemSMF(i).Add("用途地域1")
-                If bRen = False Then
+                If fMansion = False Then
                     arrListItemSMF(i).Add("建ぺい率2")
                     arrListItemSMF(i).Add("容積率2")
                 End If
                 arrListItemSMF(i).Add("用途地域2")
-                If bRen = False Then
+                If fMansion = False Then
                     arrListItemSMF(i).Add("地目")
                 End If
-                If bUriK = False Then
+                If fLand = False Then
                     arrListItemSMF(i).Add("建物構造")
                 End If
-                If bRen = False Then
+                If fMansion = False Then
                     arrListItemSMF(i).Add("都市計画")
                 End If
                 arrListItemSMF(i).Add("国土法届出")
                 arrListItemSMF(i).Add("土地権利")
-                If bRen = False Then
+                If fMansion = False Then
                     arrListItemSMF(i).Add("借地期間年")
                     arrListItemSMF(i).Add("借地期間月")
                     arrListItemSMF(i).Add("借地期限年")
                     arrListItemSMF(i).Add("借地期限月")
                     arrListItemSMF(i).Add("借地料")
                 End If
-                If bRen = True Or bRenS = True Or bAll = True Then
+                If fMansion = True Or fInvestment = True Or fAll = True Then
                     arrListItemSMF(i).Add("棟総戸数")
                 End If
-                If bRen = True Or bAll = True Then
+                If fMansion = True Or fAll = True Then
                     arrListItemSMF(i).Add("管理組合")
                     arrListItemSMF(i).Add("管理形態")
                     arrListItemSMF(i).Add("管理会社")
@@ -315,17 +315,17 @@ Partial Public Class frmDesign
                 arrListItemSMF(i).Add("最寄施設距離")
                 arrListItemSMF(i).Add("建築確認番号")
                 arrListItemSMF(i).Add("特記事項")
-                If bRenS = True Or bAll = True Then
+                If fInvestment = True Or fAll = True Then
                     arrListItemSMF(i).Add("備考")
                 End If
                 arrListItemSMF(i).Add("Webコメント")
                 arrListItemSMF(i).Add("携帯Webコメント")
                 arrListItemSMF(i).Add("区分")
-                If bRen = False Then
+                If fMansion = False Then
                     arrListItemSMF(i).Add("接道状況")
                 End If
 
-                If bRen = False Then
+                If fMansion = False Then
                     arrListItemSMF(i).Add("接道種別1")
                     arrListItemSMF(i).Add("位置指定1")
                     arrListItemSMF(i).Add("接道方向1")

@@ -215,37 +215,37 @@ Partial Public Class frmDesign
     ''' <remarks></remarks>
     Private Sub CreateItemArray()
         '種目用フラグ
-        Dim fHingle As Boolean = False
-        Dim fHinglePackage As Boolean = False
-        Dim fConv As Boolean = False
-        Dim fManshon As Boolean = False
-        Dim fParking As Boolean = False
+        Dim fHouse As Boolean = False
+        Dim fLand As Boolean = False
+        Dim fMansion As Boolean = False
+        Dim fAll As Boolean = False
+        Dim fInvestment As Boolean = False
 
         Try
             ' Index i matches the type order used in InitHeadTable, InitItemTable and
-            ' rdbItemSyubetu1 to 5: 0 fHingle, 1 fConv, 2 fHinglePackage, 3 fParking, 4 fManshon.
+            ' rdbItemSyubetu1 to 5: 0 fHouse, 1 fMansion, 2 fLand, 3 fInvestment, 4 fAll.
             ' Every default cell in InitItemTable appears in the list of the same index, so
             ' removing an entry here can leave a default that is not in its own list.
             For i = 0 To 4
 
                 ' All flags are reset on each pass so that exactly one is True for the current
                 ' index.
-                fHingle = False
-                fConv = False
-                fHinglePackage = False
-                fParking = False
-                fManshon = False
+                fHouse = False
+                fMansion = False
+                fLand = False
+                fInvestment = False
+                fAll = False
                 Select Case i
                     Case 0
-                        fHingle = True
+                        fHouse = True
                     Case 1
-                        fConv = True
+                        fMansion = True
                     Case 2
-                        fHinglePackage = True
+                        fLand = True
                     Case 3
-                        fParking = True
+                        fInvestment = True
                     Case 4
-                        fManshon = True
+                        fAll = True
                 End Select
 
                 arrItem(i) = New ArrayList
@@ -279,109 +279,109 @@ Partial Public Class frmDesign
                 arrItem(i).Add("車3")
                 ' The flag checks below decide which items each type offers. The order of Add
                 ' calls is the order shown in the combo list.
-                If fHinglePackage = False Then
+                If fLand = False Then
                     arrItem(i).Add("消費税")
                 End If
-                If fConv Or fManshon Then
+                If fMansion Or fAll Then
                     arrItem(i).Add("管理費")
                     arrItem(i).Add("修繕積立費")
                 End If
-                If fHinglePackage Or fManshon Then
+                If fLand Or fAll Then
                     arrItem(i).Add("坪単価")
                 End If
-                If fParking Or fManshon Then
+                If fInvestment Or fAll Then
                     arrItem(i).Add("現状・予想")
                     arrItem(i).Add("利回り")
                     arrItem(i).Add("年間収入")
                 End If
                 arrItem(i).Add("物件名")
                 arrItem(i).Add("物件名フリガナ")
-                If fConv Or fManshon Then
+                If fMansion Or fAll Then
                     arrItem(i).Add("号室")
                 End If
-                If fHingle Or fConv Or fManshon Then
+                If fHouse Or fMansion Or fAll Then
                     arrItem(i).Add("部屋数")
                     arrItem(i).Add("間取")
                     arrItem(i).Add("間取詳細")
                 End If
                 arrItem(i).Add("住所1")
                 arrItem(i).Add("住所2")
-                If fHinglePackage = False Then
+                If fLand = False Then
                     arrItem(i).Add("西暦築年月")
                     arrItem(i).Add("築年数")
                 End If
                 arrItem(i).Add("現況")
-                If fHingle Or fParking Or fManshon Then
+                If fHouse Or fInvestment Or fAll Then
                     arrItem(i).Add("地上階")
                     arrItem(i).Add("地下階")
                 End If
-                If fConv Then
+                If fMansion Then
                     arrItem(i).Add("所在階")
                 End If
-                If fConv Or fParking Or fManshon Then
+                If fMansion Or fInvestment Or fAll Then
                     arrItem(i).Add("階建")
                     arrItem(i).Add("階/階建")
                 End If
-                If fHinglePackage = False Then
+                If fLand = False Then
                     arrItem(i).Add("駐車場")
                 End If
-                If fConv Or fManshon Then
+                If fMansion Or fAll Then
                     arrItem(i).Add("駐車場月額")
                 End If
-                If fHinglePackage Or fManshon Then
+                If fLand Or fAll Then
                     arrItem(i).Add("建築条件")
                 End If
                 arrItem(i).Add("計測方法")
-                ' fConv gets no land, road or lease items.
-                If fConv = False Then
+                ' fMansion gets no land, road or lease items.
+                If fMansion = False Then
                     arrItem(i).Add("土地面積")
                     arrItem(i).Add("土地面積(坪)")
                 End If
-                If fHingle Or fParking Or fManshon Then
+                If fHouse Or fInvestment Or fAll Then
                     arrItem(i).Add("建物面積")
                     arrItem(i).Add("建物面積(坪)")
                 End If
-                If fConv Then
+                If fMansion Then
                     arrItem(i).Add("専有面積")
                     arrItem(i).Add("専有面積(坪)")
                 End If
                 arrItem(i).Add("私道面積")
-                If fConv Or fManshon Then
+                If fMansion Or fAll Then
                     arrItem(i).Add("バルコニ面積")
                     arrItem(i).Add("方向")
                 End If
-                If fConv = False Then
+                If fMansion = False Then
                     arrItem(i).Add("建ぺい率1")
                     arrItem(i).Add("容積率1")
                 End If
                 arrItem(i).Add("用途地域1")
-                If fConv = False Then
+                If fMansion = False Then
                     arrItem(i).Add("建ぺい率2")
                     arrItem(i).Add("容積率2")
                 End If
                 arrItem(i).Add("用途地域2")
-                If fConv = False Then
+                If fMansion = False Then
                     arrItem(i).Add("地目")
                 End If
-                If fHinglePackage = False Then
+                If fLand = False Then
                     arrItem(i).Add("建物構造")
                 End If
-                If fConv = False Then
+                If fMansion = False Then
                     arrItem(i).Add("都市計画")
                 End If
                 arrItem(i).Add("国土法届出")
                 arrItem(i).Add("土地権利")
-                If fConv = False Then
+                If fMansion = False Then
                     arrItem(i).Add("借地期間年")
                     arrItem(i).Add("借地期間月")
                     arrItem(i).Add("借地期限年")
                     arrItem(i).Add("借地期限月")
                     arrItem(i).Add("借地料")
                 End If
-                If fConv Or fParking Or fManshon Then
+                If fMansion Or fInvestment Or fAll Then
                     arrItem(i).Add("棟総戸数")
                 End If
-                If fConv Or fManshon Then
+                If fMansion Or fAll Then
                     arrItem(i).Add("管理組合")
                     arrItem(i).Add("管理形態")
                     arrItem(i).Add("管理会社")
@@ -404,15 +404,15 @@ Partial Public Class frmDesign
                 arrItem(i).Add("最寄施設距離")
                 arrItem(i).Add("建築確認番号")
                 arrItem(i).Add("特記事項")
-                If fParking Or fManshon Then
+                If fInvestment Or fAll Then
                     arrItem(i).Add("備考")
                 End If
                 arrItem(i).Add("Webコメント")
                 arrItem(i).Add("区分")
-                If fConv = False Then
+                If fMansion = False Then
                     arrItem(i).Add("接道状況")
                 End If
-                If fConv = False Then
+                If fMansion = False Then
                     arrItem(i).Add("接道種別1")
                     arrItem(i).Add("位置指定1")
                     arrItem(i).Add("接道方向1")
