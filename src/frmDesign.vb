@@ -258,9 +258,6 @@ Partial Public Class frmDesign
     Friend WithEvents rdbItemSyubetuDetS3 As System.Windows.Forms.RadioButton
     Friend WithEvents rdbItemSyubetuDetS5 As System.Windows.Forms.RadioButton
     Friend WithEvents rdbItemSyubetuDetS4 As System.Windows.Forms.RadioButton
-    ''' <summary>
-    ''' The same DataError rule applies here as for ItemColumn1.
-    ''' </summary>
     Friend WithEvents DetailItemCol1 As System.Windows.Forms.DataGridViewComboBoxColumn
     Friend WithEvents DetailItemCol2 As System.Windows.Forms.DataGridViewComboBoxColumn
     Friend WithEvents DetailItemCol3 As System.Windows.Forms.DataGridViewComboBoxColumn
@@ -280,9 +277,6 @@ Partial Public Class frmDesign
     ''' Text name columns and combo item columns alternate here as well, making two pairs.
     ''' </summary>
     Friend WithEvents DetailBottomName1 As System.Windows.Forms.DataGridViewTextBoxColumn
-    ''' <summary>
-    ''' The same DataError rule applies here as for ItemColumn1.
-    ''' </summary>
     Friend WithEvents DetailBottomItem1 As System.Windows.Forms.DataGridViewComboBoxColumn
     Friend WithEvents DetailBottomName2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DetailBottomItem2 As System.Windows.Forms.DataGridViewComboBoxColumn
@@ -312,9 +306,6 @@ Partial Public Class frmDesign
     Friend WithEvents GroupBox70 As System.Windows.Forms.GroupBox
     Friend WithEvents chkUpdateDate As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox71 As System.Windows.Forms.GroupBox
-    ''' <summary>
-    ''' SelectedIndex is -1 while nothing is chosen, the same case as cmbUnderText.
-    ''' </summary>
     Friend WithEvents cmbTitle03 As System.Windows.Forms.ComboBox
     Friend WithEvents Label55 As System.Windows.Forms.Label
     Friend WithEvents txtTitle03 As System.Windows.Forms.TextBox
