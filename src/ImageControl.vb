@@ -127,8 +127,8 @@ Public Class ImageControl
                     picImage.LoadAsync(gPath & gImgPath & "\" & _ImageName)
                 Catch
                     MsgBox("選択された画像が描画できませんでした。" & vbCrLf & "選択前の画像に戻ります。", MsgBoxStyle.Exclamation, "描画エラー")
-                    ' On failure the same-named file from the release folder (gImgPath_M) is copied back over
-                    ' the work copy and loaded.
+                    ' On failure the same-named file from the release folder (gImgPath_M) is copied
+                    ' back over the work copy and loaded.
                     File.Copy(gPath & gImgPath_M & "\" & _ImageName, gPath & gImgPath & "\" & _ImageName, True)
                     picImage.LoadAsync()
                 End Try
@@ -148,7 +148,7 @@ Public Class ImageControl
                 Catch
                     MsgBox("選択された画像が描画できませんでした。" & vbCrLf & "選択前の画像に戻ります。", MsgBoxStyle.Exclamation, "描画エラー")
                     ' 画像と同じく、dyn\release の同名ファイルを作業用へ戻して読み直す
-                    hStream.Close()
+                    If hStream IsNot Nothing Then hStream.Close()
                     hStream = Nothing
                     File.Copy(gPath & gImgPath_M & "\" & _AnimeGif, gPath & gImgPath & "\" & _AnimeGif, True)
                     StartAnime()
