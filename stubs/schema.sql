@@ -140,4 +140,4 @@ CREATE TABLE SearchConditions (SetID INTEGER, CondID INTEGER, CondType INTEGER, 
 CREATE TABLE 特色マスタ (ID INTEGER PRIMARY KEY, 種別番号 INTEGER, 表示順番 INTEGER);
 CREATE TABLE 特選マスタ (ID INTEGER PRIMARY KEY, 切替フラグ INTEGER, 表示順番 INTEGER);
 -- ホストが必ず持つ物件種別の5行
-INSERT INTO B_種別マスタ (種別番号, 種別) VALUES (0, '売地'), (1, '戸建'), (2, 'マンション'), (3, '賃貸居住用'), (4, '賃貸事業用');
+INSERT INTO B_種別マスタ (種別番号, 種別) VALUES (0, '戸建て'), (1, 'マンション'), (2, '土地'), (3, '建物全部'), (4, '建物一部');

@@ -70,7 +70,7 @@ Public Class DesignTests
     Public Sub OpenFillsEveryTabAndEachTabWritesItsPreview()
         Dim written As New List(Of String)
         WithDesign(Sub(d)
-                       Assert.Equal({"売地", "戸建", "マンション", "賃貸居住用", "賃貸事業用"}, {d.rdbItemSyubetu1.Text, d.rdbItemSyubetuDet2.Text, d.rdbItemSyubetuS3.Text, d.rdbItemSyubetuDetS4.Text, d.rdbLoan5.Text})
+                       Assert.Equal({"戸建て", "マンション", "土地", "建物全部", "建物一部"}, {d.rdbItemSyubetu1.Text, d.rdbItemSyubetuDet2.Text, d.rdbItemSyubetuS3.Text, d.rdbItemSyubetuDetS4.Text, d.rdbLoan5.Text})
                        Assert.Equal("333333", d.ccMenuBack.txtColor.Text)
                        Assert.Equal("特色", d.cmbUnderText.Text)
                        Assert.Equal({4, 4, 20, 4, 30}, {d.grdListHead.Rows.Count, d.grdDetailItem.Rows.Count, d.grdDetailBottom.Rows.Count, d.grdListItemSMF.Rows.Count, d.grdDetailItemSMF.Rows.Count})
@@ -189,6 +189,12 @@ Public Class DesignTests
     Public Sub UnreadablePickGoesBackToTheReleaseImageAndStoppedAnimationStillPaints()
         File.WriteAllText(P("bad.ico"), "not an image")
         WithDesign(Sub(d)
+                       ' 起動の直後から、どの画像ボックスにも戻し元（release）の同名ファイルがある
+                       For Each ic As ImageControl In AllControls(d).OfType(Of ImageControl)()
+                           For Each f As String In {ic.ImageName, ic.AnimeGif}
+                               If f <> "" Then Assert.True(File.Exists(P("dyn\release\" & If(TypeOf ic Is ImageControlS, "s", "p") & "\images\" & f)), ic.Name & " " & f)
+                           Next
+                       Next
                        TestEnv.Answers.Enqueue("OK")
                        PickImage(d.icFavicon, P("bad.ico"), "dyn\work\p\images")
                        Assert.Equal(File.ReadAllBytes(P("dyn\release\p\images\favicon.ico")), File.ReadAllBytes(P("dyn\work\p\images\favicon.ico")))
